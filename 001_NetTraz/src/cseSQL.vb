@@ -1,21 +1,21 @@
 Imports System.data
-Imports FirebirdSql.Data.Firebird
+Imports FirebirdSql.Data.FirebirdClient
 Public Class cseSQL
     Inherits cseArchivos
-    Dim Conexion As New FirebirdSql.Data.Firebird.FbConnection
+    Dim Conexion As New FirebirdSql.Data.FirebirdClient.FbConnection
     Private objFunciones As New cseFunciones
     ''' <summary>
     ''' This shared connection is opened and closed by each write method, so two calls on the same
     ''' instance must not overlap; opening a connection that is already open throws.
     ''' </summary>
-    Private objConexion As New FirebirdSql.Data.Firebird.FbConnection(My.Settings.setConexionDAT)
+    Private objConexion As New FirebirdSql.Data.FirebirdClient.FbConnection(My.Settings.setConexionDAT)
 
     Public Function insSQLEventosProductosVentas(ByVal _nombre_archivo As String, _
                                       ByVal _nro_transaccion As Long, _
                                       ByVal lvEstado As ListView) As Boolean
         Dim _objConexiones As New cseConexionesDB
-        Dim _objTransaccion As FirebirdSql.Data.Firebird.FbTransaction = Nothing
-        Dim _objComando As New FirebirdSql.Data.Firebird.FbCommand
+        Dim _objTransaccion As FirebirdSql.Data.FirebirdClient.FbTransaction = Nothing
+        Dim _objComando As New FirebirdSql.Data.FirebirdClient.FbCommand
         _objComando.Connection = objConexion
         _objComando.CommandType = CommandType.Text
         Dim nro_sucursal As Integer
@@ -221,7 +221,7 @@ Public Class cseSQL
             ' The commit comes only after the whole file, so a Firebird error on any line rolls
             ' back the header, the new customer and every unit of that file.
             _objTransaccion.Commit()
-        Catch ex As FirebirdSql.Data.Firebird.FbException
+        Catch ex As FirebirdSql.Data.FirebirdClient.FbException
             ' Only a Firebird error rolls back here; the message keeps the provider's full text.
             _objTransaccion.Rollback()
             Throw New Exception(ex.ToString())
@@ -238,15 +238,15 @@ Public Class cseSQL
     ''' locations are active and installed, the first row returned is used.
     ''' </summary>
     Public Function fcnBuscarSucursal() As Integer
-        Dim _objConexiones As New FirebirdSql.Data.Firebird.FbConnection(My.Settings.setConexionDAT)
-        Dim _objComando As New FirebirdSql.Data.Firebird.FbCommand
+        Dim _objConexiones As New FirebirdSql.Data.FirebirdClient.FbConnection(My.Settings.setConexionDAT)
+        Dim _objComando As New FirebirdSql.Data.FirebirdClient.FbCommand
         _objComando.Connection = _objConexiones
         _objComando.CommandType = CommandType.Text
         _objComando.CommandText = "SELECT nro_sucursal FROM sumasucursal where mar_activa = 'S' and mar_instalacion = 'S'"
         Try
             _objConexiones.Open()
             Return CInt(_objComando.ExecuteScalar())
-        Catch ex As FirebirdSql.Data.Firebird.FbException
+        Catch ex As FirebirdSql.Data.FirebirdClient.FbException
             Throw New Exception(ex.ToString)
         Catch ex As Exception
             Throw New Exception(ex.ToString)
@@ -268,7 +268,7 @@ Public Class cseSQL
     ''' Clears every parameter before adding the three key values, so anything added to the command
     ''' earlier is lost; callers that need more parameters must add them after this call.
     ''' </summary>
-    Private Sub subAgregarParametrosLote(ByVal _objComando As FirebirdSql.Data.Firebird.FbCommand, ByVal cod_alfabeta As String, _
+    Private Sub subAgregarParametrosLote(ByVal _objComando As FirebirdSql.Data.FirebirdClient.FbCommand, ByVal cod_alfabeta As String, _
                                          ByVal gtin As String, ByVal nro_serie As String)
         _objComando.Parameters.Clear()
         _objComando.Parameters.Add("@cod_alfabeta", cod_alfabeta)
@@ -294,8 +294,8 @@ Public Class cseSQL
                                          ByVal lvEstado As ListView, _
                                          ByVal _accion_evento As Integer) As Boolean
         Dim _objConexiones As New cseConexionesDB
-        Dim _objTransaccion As FirebirdSql.Data.Firebird.FbTransaction = Nothing
-        Dim _objComando As New FirebirdSql.Data.Firebird.FbCommand
+        Dim _objTransaccion As FirebirdSql.Data.FirebirdClient.FbTransaction = Nothing
+        Dim _objComando As New FirebirdSql.Data.FirebirdClient.FbCommand
         _objComando.Connection = objConexion
         _objComando.CommandType = CommandType.Text
         Dim nro_sucursal As Integer = fcnBuscarSucursal()
@@ -433,7 +433,7 @@ Public Class cseSQL
                 Next
             End With
             _objTransaccion.Commit()
-        Catch ex As FirebirdSql.Data.Firebird.FbException
+        Catch ex As FirebirdSql.Data.FirebirdClient.FbException
             _objTransaccion.Rollback()
             Throw New Exception(ex.ToString())
         Catch ex As Exception
@@ -457,11 +457,11 @@ Public Class cseSQL
         Dim hasta As String = _fecha_hasta.ToString("yyyy-MM-dd 23:59:00")
         Dim tblLaboratorios As New DataTable
 
-        Using _Conexion As New FirebirdSql.Data.Firebird.FbConnection(My.Settings.setConexionDAT)
+        Using _Conexion As New FirebirdSql.Data.FirebirdClient.FbConnection(My.Settings.setConexionDAT)
             _Conexion.Open()
             ' Query Ventas
             If _buscoventas Then
-                Dim adapterVentas As New FirebirdSql.Data.Firebird.FbDataAdapter( _
+                Dim adapterVentas As New FirebirdSql.Data.FirebirdClient.FbDataAdapter( _
                     " SELECT  " & _
                     "VTMACOMPROBTRAZABILIDAD.NRO_SUCURSAL, " & _
                     " VTMACOMPROBTRAZABILIDAD.TIP_COMPROBANTE, " & _
@@ -477,7 +477,7 @@ Public Class cseSQL
                     " WHERE (VTMACOMPROBTRAZABILIDAD.tip_comprobante like '%" & Replace(_tipocomprobante, "'", "''") & "%' and VTMACOMPROBTRAZABILIDAD.nro_comprobante LIKE '%" & Replace(_nrocomprobante, "'", "''") & "%') and VTMACOMPROBTRAZABILIDAD.FECHA_HORA BETWEEN '" & desde & "' and '" & hasta & "' and mar_anulado = 'N'  and tip_comprobante is not NULL", _Conexion)
                 adapterVentas.Fill(tblLaboratorios)
             Else
-                Dim adapterVentas As New FirebirdSql.Data.Firebird.FbDataAdapter( _
+                Dim adapterVentas As New FirebirdSql.Data.FirebirdClient.FbDataAdapter( _
                     " SELECT  " & _
                     "VTMACOMPROBTRAZABILIDAD.NRO_SUCURSAL, " & _
                     " VTMACOMPROBTRAZABILIDAD.TIP_COMPROBANTE, " & _
@@ -503,9 +503,9 @@ Public Class cseSQL
     ''' </summary>
     Public Function fcnBuscarEventosDetalle(ByVal id_comprobante As Double) As DataTable
         Dim tblLaboratorios As New DataTable
-        Using _Conexion As New FirebirdSql.Data.Firebird.FbConnection(My.Settings.setConexionDAT)
+        Using _Conexion As New FirebirdSql.Data.FirebirdClient.FbConnection(My.Settings.setConexionDAT)
             _Conexion.Open()
-            Dim adapter As New FirebirdSql.Data.Firebird.FbDataAdapter( _
+            Dim adapter As New FirebirdSql.Data.FirebirdClient.FbDataAdapter( _
                 " SELECT " & _
                 " PRMAEVENTOSPRODUCTO.NRO_SUCURSAL, " & _
                 "PRMAEVENTOSPRODUCTO.COD_ALFABETA , " & _
@@ -529,8 +529,8 @@ Public Class cseSQL
                                         ByVal nro_transaccion As Long, ByVal dgdetalle As DataGridView, ByVal lvEstado As ListView, _
                                         ByVal accion_evento As Integer) As Boolean
         Dim _objConexiones As New cseConexionesDB
-        Dim _objTransaccion As FirebirdSql.Data.Firebird.FbTransaction = Nothing
-        Dim _objComando As New FirebirdSql.Data.Firebird.FbCommand
+        Dim _objTransaccion As FirebirdSql.Data.FirebirdClient.FbTransaction = Nothing
+        Dim _objComando As New FirebirdSql.Data.FirebirdClient.FbCommand
         _objComando.Connection = objConexion
         _objComando.CommandType = CommandType.Text
         Dim i As Integer
@@ -578,7 +578,7 @@ Public Class cseSQL
                 Next
             End With
             _objTransaccion.Commit()
-        Catch ex As FirebirdSql.Data.Firebird.FbException
+        Catch ex As FirebirdSql.Data.FirebirdClient.FbException
             _objTransaccion.Rollback()
             Throw New Exception(ex.ToString())
         Catch ex As Exception

@@ -1145,6 +1145,13 @@ Public Class cseValidar
     End Function
 
     ''' <summary>
+    ''' Reads the transaction number from the sale's RTA file, whose first line is "APROBADO,&lt;number&gt;".
+    ''' </summary>
+    Public Function fcnLeerTransaccionRTA(_nombre_archivo As String) As Long
+        Return CLng(Split(IO.File.ReadAllLines(My.Settings.setCarpetaVentasRTA & Split(_nombre_archivo, ".")(0) & ".RTA")(0), ",")(1))
+    End Function
+
+    ''' <summary>
     ''' Returns the whole file as one trimmed string.
     ''' </summary>
     Public Function fcnLeerArchivoCompleto(_path_archivo As String, _nombre_archivo As String) As String

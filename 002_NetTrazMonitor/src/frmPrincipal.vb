@@ -11,7 +11,7 @@ Public Class frmPrincipal
     Dim _tamano_carpeta As Long = 0
     Dim objFunciones As New cseFunciones
     Dim objArchivos As New cseArchivos
-    Dim objLog As cseLog
+    Dim objLog As New cseLog
     Dim objPrincipal As csePrincipal
 #End Region
 
