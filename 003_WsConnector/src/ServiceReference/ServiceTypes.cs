@@ -7,12 +7,14 @@ using System.ServiceModel;
 namespace WsConnector.ServiceReference {
     [MessageContract(WrapperName="sendMedicamentos", WrapperNamespace="http://business.mywebservice.inssjp.com/", IsWrapped=true)]
     public partial class sendMedicamentos {
-        [MessageBodyMember(Namespace="", Order=0)]
-        [XmlElement("arg0")]
+        [MessageBodyMember(Namespace="http://business.mywebservice.inssjp.com/", Order=0)]
+        [XmlElement("arg0", Form=XmlSchemaForm.Unqualified)]
         public medicamentosDTO[] arg0;
-        [MessageBodyMember(Namespace="", Order=1)]
+        [MessageBodyMember(Namespace="http://business.mywebservice.inssjp.com/", Order=1)]
+        [XmlElement(Form=XmlSchemaForm.Unqualified)]
         public string arg1;
-        [MessageBodyMember(Namespace="", Order=2)]
+        [MessageBodyMember(Namespace="http://business.mywebservice.inssjp.com/", Order=2)]
+        [XmlElement(Form=XmlSchemaForm.Unqualified)]
         public string arg2;
 
         public sendMedicamentos() {
@@ -27,18 +29,21 @@ namespace WsConnector.ServiceReference {
 
     [MessageContract(WrapperName="sendMedicamentosResponse", WrapperNamespace="http://business.mywebservice.inssjp.com/", IsWrapped=true)]
     public partial class sendMedicamentosResponse {
-        [MessageBodyMember(Namespace="", Order=0)]
+        [MessageBodyMember(Namespace="http://business.mywebservice.inssjp.com/", Order=0)]
+        [XmlElement(Form=XmlSchemaForm.Unqualified)]
         public webServiceResult @return;
     }
 
     [MessageContract(WrapperName="sendMedicamentosFraccion", WrapperNamespace="http://business.mywebservice.inssjp.com/", IsWrapped=true)]
     public partial class sendMedicamentosFraccion {
-        [MessageBodyMember(Namespace="", Order=0)]
-        [XmlElement("arg0")]
+        [MessageBodyMember(Namespace="http://business.mywebservice.inssjp.com/", Order=0)]
+        [XmlElement("arg0", Form=XmlSchemaForm.Unqualified)]
         public medicamentosDTOFraccion[] arg0;
-        [MessageBodyMember(Namespace="", Order=1)]
+        [MessageBodyMember(Namespace="http://business.mywebservice.inssjp.com/", Order=1)]
+        [XmlElement(Form=XmlSchemaForm.Unqualified)]
         public string arg1;
-        [MessageBodyMember(Namespace="", Order=2)]
+        [MessageBodyMember(Namespace="http://business.mywebservice.inssjp.com/", Order=2)]
+        [XmlElement(Form=XmlSchemaForm.Unqualified)]
         public string arg2;
 
         public sendMedicamentosFraccion() {
@@ -47,18 +52,21 @@ namespace WsConnector.ServiceReference {
 
     [MessageContract(WrapperName="sendMedicamentosFraccionResponse", WrapperNamespace="http://business.mywebservice.inssjp.com/", IsWrapped=true)]
     public partial class sendMedicamentosFraccionResponse {
-        [MessageBodyMember(Namespace="", Order=0)]
+        [MessageBodyMember(Namespace="http://business.mywebservice.inssjp.com/", Order=0)]
+        [XmlElement(Form=XmlSchemaForm.Unqualified)]
         public webServiceResult @return;
     }
 
     [MessageContract(WrapperName="sendMedicamentosDHSerie", WrapperNamespace="http://business.mywebservice.inssjp.com/", IsWrapped=true)]
     public partial class sendMedicamentosDHSerie {
-        [MessageBodyMember(Namespace="", Order=0)]
-        [XmlElement("arg0")]
+        [MessageBodyMember(Namespace="http://business.mywebservice.inssjp.com/", Order=0)]
+        [XmlElement("arg0", Form=XmlSchemaForm.Unqualified)]
         public medicamentosDTODHSerie[] arg0;
-        [MessageBodyMember(Namespace="", Order=1)]
+        [MessageBodyMember(Namespace="http://business.mywebservice.inssjp.com/", Order=1)]
+        [XmlElement(Form=XmlSchemaForm.Unqualified)]
         public string arg1;
-        [MessageBodyMember(Namespace="", Order=2)]
+        [MessageBodyMember(Namespace="http://business.mywebservice.inssjp.com/", Order=2)]
+        [XmlElement(Form=XmlSchemaForm.Unqualified)]
         public string arg2;
 
         public sendMedicamentosDHSerie() {
@@ -67,17 +75,21 @@ namespace WsConnector.ServiceReference {
 
     [MessageContract(WrapperName="sendMedicamentosDHSerieResponse", WrapperNamespace="http://business.mywebservice.inssjp.com/", IsWrapped=true)]
     public partial class sendMedicamentosDHSerieResponse {
-        [MessageBodyMember(Namespace="", Order=0)]
+        [MessageBodyMember(Namespace="http://business.mywebservice.inssjp.com/", Order=0)]
+        [XmlElement(Form=XmlSchemaForm.Unqualified)]
         public webServiceResult @return;
     }
 
     [MessageContract(WrapperName="sendCancelacTransacc", WrapperNamespace="http://business.mywebservice.inssjp.com/", IsWrapped=true)]
     public partial class sendCancelacTransacc {
-        [MessageBodyMember(Namespace="", Order=0)]
+        [MessageBodyMember(Namespace="http://business.mywebservice.inssjp.com/", Order=0)]
+        [XmlElement(Form=XmlSchemaForm.Unqualified)]
         public long arg0;
-        [MessageBodyMember(Namespace="", Order=1)]
+        [MessageBodyMember(Namespace="http://business.mywebservice.inssjp.com/", Order=1)]
+        [XmlElement(Form=XmlSchemaForm.Unqualified)]
         public string arg1;
-        [MessageBodyMember(Namespace="", Order=2)]
+        [MessageBodyMember(Namespace="http://business.mywebservice.inssjp.com/", Order=2)]
+        [XmlElement(Form=XmlSchemaForm.Unqualified)]
         public string arg2;
 
         public sendCancelacTransacc() {
@@ -92,21 +104,27 @@ namespace WsConnector.ServiceReference {
 
     [MessageContract(WrapperName="sendCancelacTransaccResponse", WrapperNamespace="http://business.mywebservice.inssjp.com/", IsWrapped=true)]
     public partial class sendCancelacTransaccResponse {
-        [MessageBodyMember(Namespace="", Order=0)]
+        [MessageBodyMember(Namespace="http://business.mywebservice.inssjp.com/", Order=0)]
+        [XmlElement(Form=XmlSchemaForm.Unqualified)]
         public webServiceResult @return;
     }
 
     [MessageContract(WrapperName="sendCancelacTransaccParcial", WrapperNamespace="http://business.mywebservice.inssjp.com/", IsWrapped=true)]
     public partial class sendCancelacTransaccParcial {
-        [MessageBodyMember(Namespace="", Order=0)]
+        [MessageBodyMember(Namespace="http://business.mywebservice.inssjp.com/", Order=0)]
+        [XmlElement(Form=XmlSchemaForm.Unqualified)]
         public long arg0;
-        [MessageBodyMember(Namespace="", Order=1)]
+        [MessageBodyMember(Namespace="http://business.mywebservice.inssjp.com/", Order=1)]
+        [XmlElement(Form=XmlSchemaForm.Unqualified)]
         public string arg1;
-        [MessageBodyMember(Namespace="", Order=2)]
+        [MessageBodyMember(Namespace="http://business.mywebservice.inssjp.com/", Order=2)]
+        [XmlElement(Form=XmlSchemaForm.Unqualified)]
         public string arg2;
-        [MessageBodyMember(Namespace="", Order=3)]
+        [MessageBodyMember(Namespace="http://business.mywebservice.inssjp.com/", Order=3)]
+        [XmlElement(Form=XmlSchemaForm.Unqualified)]
         public string arg3;
-        [MessageBodyMember(Namespace="", Order=4)]
+        [MessageBodyMember(Namespace="http://business.mywebservice.inssjp.com/", Order=4)]
+        [XmlElement(Form=XmlSchemaForm.Unqualified)]
         public string arg4;
 
         public sendCancelacTransaccParcial() {
@@ -115,18 +133,21 @@ namespace WsConnector.ServiceReference {
 
     [MessageContract(WrapperName="sendCancelacTransaccParcialResponse", WrapperNamespace="http://business.mywebservice.inssjp.com/", IsWrapped=true)]
     public partial class sendCancelacTransaccParcialResponse {
-        [MessageBodyMember(Namespace="", Order=0)]
+        [MessageBodyMember(Namespace="http://business.mywebservice.inssjp.com/", Order=0)]
+        [XmlElement(Form=XmlSchemaForm.Unqualified)]
         public webServiceResult @return;
     }
 
     [MessageContract(WrapperName="sendAlertaTransacc", WrapperNamespace="http://business.mywebservice.inssjp.com/", IsWrapped=true)]
     public partial class sendAlertaTransacc {
-        [MessageBodyMember(Namespace="", Order=0)]
+        [MessageBodyMember(Namespace="http://business.mywebservice.inssjp.com/", Order=0)]
+        [XmlElement(Form=XmlSchemaForm.Unqualified)]
         public string arg0;
-        [MessageBodyMember(Namespace="", Order=1)]
+        [MessageBodyMember(Namespace="http://business.mywebservice.inssjp.com/", Order=1)]
+        [XmlElement(Form=XmlSchemaForm.Unqualified)]
         public string arg1;
-        [MessageBodyMember(Namespace="", Order=2)]
-        [XmlElement("arg2")]
+        [MessageBodyMember(Namespace="http://business.mywebservice.inssjp.com/", Order=2)]
+        [XmlElement("arg2", Form=XmlSchemaForm.Unqualified)]
         public long[] arg2;
 
         public sendAlertaTransacc() {
@@ -141,18 +162,21 @@ namespace WsConnector.ServiceReference {
 
     [MessageContract(WrapperName="sendAlertaTransaccResponse", WrapperNamespace="http://business.mywebservice.inssjp.com/", IsWrapped=true)]
     public partial class sendAlertaTransaccResponse {
-        [MessageBodyMember(Namespace="", Order=0)]
+        [MessageBodyMember(Namespace="http://business.mywebservice.inssjp.com/", Order=0)]
+        [XmlElement(Form=XmlSchemaForm.Unqualified)]
         public webServiceResult @return;
     }
 
     [MessageContract(WrapperName="sendConfirmaTransacc", WrapperNamespace="http://business.mywebservice.inssjp.com/", IsWrapped=true)]
     public partial class sendConfirmaTransacc {
-        [MessageBodyMember(Namespace="", Order=0)]
+        [MessageBodyMember(Namespace="http://business.mywebservice.inssjp.com/", Order=0)]
+        [XmlElement(Form=XmlSchemaForm.Unqualified)]
         public string arg0;
-        [MessageBodyMember(Namespace="", Order=1)]
+        [MessageBodyMember(Namespace="http://business.mywebservice.inssjp.com/", Order=1)]
+        [XmlElement(Form=XmlSchemaForm.Unqualified)]
         public string arg1;
-        [MessageBodyMember(Namespace="", Order=2)]
-        [XmlElement("arg2")]
+        [MessageBodyMember(Namespace="http://business.mywebservice.inssjp.com/", Order=2)]
+        [XmlElement("arg2", Form=XmlSchemaForm.Unqualified)]
         public confirmacionTransaccionDTO[] arg2;
 
         public sendConfirmaTransacc() {
@@ -167,45 +191,63 @@ namespace WsConnector.ServiceReference {
 
     [MessageContract(WrapperName="sendConfirmaTransaccResponse", WrapperNamespace="http://business.mywebservice.inssjp.com/", IsWrapped=true)]
     public partial class sendConfirmaTransaccResponse {
-        [MessageBodyMember(Namespace="", Order=0)]
+        [MessageBodyMember(Namespace="http://business.mywebservice.inssjp.com/", Order=0)]
+        [XmlElement(Form=XmlSchemaForm.Unqualified)]
         public webServiceConfirmResult @return;
     }
 
     [MessageContract(WrapperName="getTransaccionesNoConfirmadas", WrapperNamespace="http://business.mywebservice.inssjp.com/", IsWrapped=true)]
     public partial class getTransaccionesNoConfirmadas {
-        [MessageBodyMember(Namespace="", Order=0)]
+        [MessageBodyMember(Namespace="http://business.mywebservice.inssjp.com/", Order=0)]
+        [XmlElement(Form=XmlSchemaForm.Unqualified)]
         public string arg0;
-        [MessageBodyMember(Namespace="", Order=1)]
+        [MessageBodyMember(Namespace="http://business.mywebservice.inssjp.com/", Order=1)]
+        [XmlElement(Form=XmlSchemaForm.Unqualified)]
         public string arg1;
-        [MessageBodyMember(Namespace="", Order=2)]
+        [MessageBodyMember(Namespace="http://business.mywebservice.inssjp.com/", Order=2)]
+        [XmlElement(Form=XmlSchemaForm.Unqualified)]
         public long arg2;
-        [MessageBodyMember(Namespace="", Order=3)]
+        [MessageBodyMember(Namespace="http://business.mywebservice.inssjp.com/", Order=3)]
+        [XmlElement(Form=XmlSchemaForm.Unqualified)]
         public string arg3;
-        [MessageBodyMember(Namespace="", Order=4)]
+        [MessageBodyMember(Namespace="http://business.mywebservice.inssjp.com/", Order=4)]
+        [XmlElement(Form=XmlSchemaForm.Unqualified)]
         public string arg4;
-        [MessageBodyMember(Namespace="", Order=5)]
+        [MessageBodyMember(Namespace="http://business.mywebservice.inssjp.com/", Order=5)]
+        [XmlElement(Form=XmlSchemaForm.Unqualified)]
         public string arg5;
-        [MessageBodyMember(Namespace="", Order=6)]
+        [MessageBodyMember(Namespace="http://business.mywebservice.inssjp.com/", Order=6)]
+        [XmlElement(Form=XmlSchemaForm.Unqualified)]
         public string arg6;
-        [MessageBodyMember(Namespace="", Order=7)]
+        [MessageBodyMember(Namespace="http://business.mywebservice.inssjp.com/", Order=7)]
+        [XmlElement(Form=XmlSchemaForm.Unqualified)]
         public long arg7;
-        [MessageBodyMember(Namespace="", Order=8)]
+        [MessageBodyMember(Namespace="http://business.mywebservice.inssjp.com/", Order=8)]
+        [XmlElement(Form=XmlSchemaForm.Unqualified)]
         public string arg8;
-        [MessageBodyMember(Namespace="", Order=9)]
+        [MessageBodyMember(Namespace="http://business.mywebservice.inssjp.com/", Order=9)]
+        [XmlElement(Form=XmlSchemaForm.Unqualified)]
         public string arg9;
-        [MessageBodyMember(Namespace="", Order=10)]
+        [MessageBodyMember(Namespace="http://business.mywebservice.inssjp.com/", Order=10)]
+        [XmlElement(Form=XmlSchemaForm.Unqualified)]
         public string arg10;
-        [MessageBodyMember(Namespace="", Order=11)]
+        [MessageBodyMember(Namespace="http://business.mywebservice.inssjp.com/", Order=11)]
+        [XmlElement(Form=XmlSchemaForm.Unqualified)]
         public string arg11;
-        [MessageBodyMember(Namespace="", Order=12)]
+        [MessageBodyMember(Namespace="http://business.mywebservice.inssjp.com/", Order=12)]
+        [XmlElement(Form=XmlSchemaForm.Unqualified)]
         public string arg12;
-        [MessageBodyMember(Namespace="", Order=13)]
+        [MessageBodyMember(Namespace="http://business.mywebservice.inssjp.com/", Order=13)]
+        [XmlElement(Form=XmlSchemaForm.Unqualified)]
         public string arg13;
-        [MessageBodyMember(Namespace="", Order=14)]
+        [MessageBodyMember(Namespace="http://business.mywebservice.inssjp.com/", Order=14)]
+        [XmlElement(Form=XmlSchemaForm.Unqualified)]
         public long arg14;
-        [MessageBodyMember(Namespace="", Order=15)]
+        [MessageBodyMember(Namespace="http://business.mywebservice.inssjp.com/", Order=15)]
+        [XmlElement(Form=XmlSchemaForm.Unqualified)]
         public long arg15;
-        [MessageBodyMember(Namespace="", Order=16)]
+        [MessageBodyMember(Namespace="http://business.mywebservice.inssjp.com/", Order=16)]
+        [XmlElement(Form=XmlSchemaForm.Unqualified)]
         public long arg16;
 
         public getTransaccionesNoConfirmadas() {
@@ -234,43 +276,60 @@ namespace WsConnector.ServiceReference {
 
     [MessageContract(WrapperName="getTransaccionesNoConfirmadasResponse", WrapperNamespace="http://business.mywebservice.inssjp.com/", IsWrapped=true)]
     public partial class getTransaccionesNoConfirmadasResponse {
-        [MessageBodyMember(Namespace="", Order=0)]
+        [MessageBodyMember(Namespace="http://business.mywebservice.inssjp.com/", Order=0)]
+        [XmlElement(Form=XmlSchemaForm.Unqualified)]
         public transaccionesNoConfirmadasWSResult @return;
     }
 
     [MessageContract(WrapperName="getEnviosPropiosAlertados", WrapperNamespace="http://business.mywebservice.inssjp.com/", IsWrapped=true)]
     public partial class getEnviosPropiosAlertados {
-        [MessageBodyMember(Namespace="", Order=0)]
+        [MessageBodyMember(Namespace="http://business.mywebservice.inssjp.com/", Order=0)]
+        [XmlElement(Form=XmlSchemaForm.Unqualified)]
         public string arg0;
-        [MessageBodyMember(Namespace="", Order=1)]
+        [MessageBodyMember(Namespace="http://business.mywebservice.inssjp.com/", Order=1)]
+        [XmlElement(Form=XmlSchemaForm.Unqualified)]
         public string arg1;
-        [MessageBodyMember(Namespace="", Order=2)]
+        [MessageBodyMember(Namespace="http://business.mywebservice.inssjp.com/", Order=2)]
+        [XmlElement(Form=XmlSchemaForm.Unqualified)]
         public long arg2;
-        [MessageBodyMember(Namespace="", Order=3)]
+        [MessageBodyMember(Namespace="http://business.mywebservice.inssjp.com/", Order=3)]
+        [XmlElement(Form=XmlSchemaForm.Unqualified)]
         public string arg3;
-        [MessageBodyMember(Namespace="", Order=4)]
+        [MessageBodyMember(Namespace="http://business.mywebservice.inssjp.com/", Order=4)]
+        [XmlElement(Form=XmlSchemaForm.Unqualified)]
         public string arg4;
-        [MessageBodyMember(Namespace="", Order=5)]
+        [MessageBodyMember(Namespace="http://business.mywebservice.inssjp.com/", Order=5)]
+        [XmlElement(Form=XmlSchemaForm.Unqualified)]
         public string arg5;
-        [MessageBodyMember(Namespace="", Order=6)]
+        [MessageBodyMember(Namespace="http://business.mywebservice.inssjp.com/", Order=6)]
+        [XmlElement(Form=XmlSchemaForm.Unqualified)]
         public string arg6;
-        [MessageBodyMember(Namespace="", Order=7)]
+        [MessageBodyMember(Namespace="http://business.mywebservice.inssjp.com/", Order=7)]
+        [XmlElement(Form=XmlSchemaForm.Unqualified)]
         public long arg7;
-        [MessageBodyMember(Namespace="", Order=8)]
+        [MessageBodyMember(Namespace="http://business.mywebservice.inssjp.com/", Order=8)]
+        [XmlElement(Form=XmlSchemaForm.Unqualified)]
         public string arg8;
-        [MessageBodyMember(Namespace="", Order=9)]
+        [MessageBodyMember(Namespace="http://business.mywebservice.inssjp.com/", Order=9)]
+        [XmlElement(Form=XmlSchemaForm.Unqualified)]
         public string arg9;
-        [MessageBodyMember(Namespace="", Order=10)]
+        [MessageBodyMember(Namespace="http://business.mywebservice.inssjp.com/", Order=10)]
+        [XmlElement(Form=XmlSchemaForm.Unqualified)]
         public string arg10;
-        [MessageBodyMember(Namespace="", Order=11)]
+        [MessageBodyMember(Namespace="http://business.mywebservice.inssjp.com/", Order=11)]
+        [XmlElement(Form=XmlSchemaForm.Unqualified)]
         public string arg11;
-        [MessageBodyMember(Namespace="", Order=12)]
+        [MessageBodyMember(Namespace="http://business.mywebservice.inssjp.com/", Order=12)]
+        [XmlElement(Form=XmlSchemaForm.Unqualified)]
         public string arg12;
-        [MessageBodyMember(Namespace="", Order=13)]
+        [MessageBodyMember(Namespace="http://business.mywebservice.inssjp.com/", Order=13)]
+        [XmlElement(Form=XmlSchemaForm.Unqualified)]
         public string arg13;
-        [MessageBodyMember(Namespace="", Order=14)]
+        [MessageBodyMember(Namespace="http://business.mywebservice.inssjp.com/", Order=14)]
+        [XmlElement(Form=XmlSchemaForm.Unqualified)]
         public long arg14;
-        [MessageBodyMember(Namespace="", Order=15)]
+        [MessageBodyMember(Namespace="http://business.mywebservice.inssjp.com/", Order=15)]
+        [XmlElement(Form=XmlSchemaForm.Unqualified)]
         public long arg15;
 
         public getEnviosPropiosAlertados() {
@@ -279,7 +338,8 @@ namespace WsConnector.ServiceReference {
 
     [MessageContract(WrapperName="getEnviosPropiosAlertadosResponse", WrapperNamespace="http://business.mywebservice.inssjp.com/", IsWrapped=true)]
     public partial class getEnviosPropiosAlertadosResponse {
-        [MessageBodyMember(Namespace="", Order=0)]
+        [MessageBodyMember(Namespace="http://business.mywebservice.inssjp.com/", Order=0)]
+        [XmlElement(Form=XmlSchemaForm.Unqualified)]
         public transaccionesNoConfirmadasWSResult @return;
     }
 
