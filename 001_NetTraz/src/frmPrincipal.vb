@@ -187,6 +187,8 @@ Public Class frmPrincipal
             objLog.fcnMostrarEstado(listEstado, ex.ToString, 1)
             mNotifyIcon.ShowBalloonTip(5000, "ERROR INTERNO..", "REVISE EL MONITOR NETTRAZ..", ToolTipIcon.Error)
         Finally
+            ' Also after a failed file, so the folder is scanned again on the next tick.
+            _tamano_carpeta = 0
         End Try
 
     End Sub

@@ -1,0 +1,7 @@
+Namespace My
+
+    <Global.System.Configuration.SettingsProvider(GetType(cseAjustesProvider))> _
+    Partial Friend NotInheritable Class MySettings
+    End Class
+
+End Namespace
