@@ -55,10 +55,14 @@ case "$1" in
     export NETTRAZ_TEST_WS=$ws
     dotnet build "$root/tests/Tests.slnx" -nologo -v q
     runner=$(ls -d ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net462)/xunit.console.exe
-    status=0
+    status=0 salida=$(mktemp)
     for t in WsConnector.Tests NetTraz.Tests NetTrazMonitor.Tests; do
-      xvfb-run -a -s "-screen 0 1024x768x24" mono "$runner" "$root/tests/$t/bin/Debug/net48/$t.dll" -parallel none || status=1
+      xvfb-run -a -s "-screen 0 1024x768x24" mono "$runner" "$root/tests/$t/bin/Debug/net48/$t.dll" \
+        -parallel none -appdomains denied | tee -a "$salida"
+      [ "${PIPESTATUS[0]}" = 0 ] || status=1
     done
+    sed -n 's/.*Total: \([0-9]*\), Errors: \([0-9]*\), Failed: \([0-9]*\).*/\1 \2 \3/p' "$salida" |
+      awk '{t+=$1; f+=$2+$3} END {print t-f " passed, " f " failed"}'
     exit $status ;;
   nettraz) instalar; preparar; cd "$home/app"; exec mono NetTraz.exe ;;
   monitor) instalar; preparar; cd "$home/app"; exec mono NetTrazMonitor.exe ;;

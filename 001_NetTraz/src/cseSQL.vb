@@ -135,7 +135,7 @@ Public Class cseSQL
                     _objComando.ExecuteNonQuery()
                     _objComando.CommandText = "Select count(cod_cliente) from MKMACLIENTE where cod_tipdoc = @cod_tipdoc and nro_doc = @nro_doc"
                     _objComando.Parameters.Clear()
-                    _objComando.Parameters.Add("@cod_tipdoc", fcnValorNull(Split(line, ",")(10).Trim))
+                    _objComando.Parameters.Add("@cod_tipdoc", tipo)
                     _objComando.Parameters.Add("@nro_doc", fcnValorNull(Split(line, ",")(11).Trim))
                     ' An existing customer with the same document type and number is left
                     ' unchanged; only a new one is inserted.
@@ -375,7 +375,9 @@ Public Class cseSQL
                     consulta &= "'" & nro_transaccion & "'," & vbCrLf
                     consulta &= evento & ")" & vbCrLf
                     _objComando.CommandText = consulta
-                    subAgregarParametrosLote(_objComando, .Item("cod_alfabeta", i).Value.ToString, .Item("gtin", i).Value.ToString, .Item("NumeroSerial", i).Value.ToString)
+                    ' Rows(i).Cells finds the column whatever the case of its name, which the grids that
+                    ' reach here spell differently; Mono's Item(name, row) only finds an exact match.
+                    subAgregarParametrosLote(_objComando, .Rows(i).Cells("cod_alfabeta").Value.ToString, .Rows(i).Cells("gtin").Value.ToString, .Rows(i).Cells("NumeroSerial").Value.ToString)
                     ' Must follow subAgregarParametrosLote, which clears the list; added before
                     ' it, @id_evento would be missing from the insert.
                     _objComando.Parameters.Add("@id_evento", id_evento)
@@ -384,7 +386,7 @@ Public Class cseSQL
                     _objComando.CommandText = "SELECT COUNT (cod_alfabeta) FROM prmalotes  WHERE nro_sucursal = " & nro_sucursal & " and cod_alfabeta = @cod_alfabeta and gtin = @gtin and nro_serie = @nro_serie"
                     ' Resets the list to the three key parameters, dropping @id_evento from the
                     ' line insert, before the stock lookup and the update that may follow.
-                    subAgregarParametrosLote(_objComando, .Item("cod_alfabeta", i).Value.ToString, .Item("gtin", i).Value.ToString, .Item("NumeroSerial", i).Value.ToString)
+                    subAgregarParametrosLote(_objComando, .Rows(i).Cells("cod_alfabeta").Value.ToString, .Rows(i).Cells("gtin").Value.ToString, .Rows(i).Cells("NumeroSerial").Value.ToString)
                     If CInt(_objComando.ExecuteScalar) > 0 Then
                         'Stock existe, hay q actualizar
                         consulta = "UPDATE prmalotes SET " & vbCrLf
@@ -394,7 +396,7 @@ Public Class cseSQL
                         _objComando.ExecuteNonQuery()
                     Else
                         'Stock noexiste hay q insertar
-                        subAgregarParametrosLote(_objComando, .Item("cod_alfabeta", i).Value.ToString, .Item("gtin", i).Value.ToString, .Item("NumeroSerial", i).Value.ToString)
+                        subAgregarParametrosLote(_objComando, .Rows(i).Cells("cod_alfabeta").Value.ToString, .Rows(i).Cells("gtin").Value.ToString, .Rows(i).Cells("NumeroSerial").Value.ToString)
                         consulta = "INSERT INTO prmalotes ( "
                         consulta &= "nro_sucursal, "
                         consulta &= "cod_alfabeta, "
@@ -406,19 +408,19 @@ Public Class cseSQL
                         consulta &= "VALUES("
                         consulta &= nro_sucursal & "," & vbCrLf
                         consulta &= "@cod_alfabeta," & vbCrLf
-                        If .Item("lote", i).Value Is Nothing Then
+                        If .Rows(i).Cells("lote").Value Is Nothing Then
                             consulta &= "NULL," & vbCrLf
                         Else
                             consulta &= "@cod_lote," & vbCrLf
-                            _objComando.Parameters.Add("@cod_lote", .Item("lote", i).Value.ToString)
+                            _objComando.Parameters.Add("@cod_lote", .Rows(i).Cells("lote").Value.ToString)
                         End If
-                        If .Item("fechavencimiento", i).Value Is Nothing Then
+                        If .Rows(i).Cells("fechavencimiento").Value Is Nothing Then
                             consulta &= "NULL," & vbCrLf
                         Else
                             consulta &= "@fec_vencimiento," & vbCrLf
                             ' The expiry cell is parsed with CDate in the current culture and
                             ' stored as yyyy-MM-dd.
-                            _objComando.Parameters.Add("@fec_vencimiento", Format(CDate(.Item("fechavencimiento", i).Value.ToString), "yyyy-MM-dd"))
+                            _objComando.Parameters.Add("@fec_vencimiento", Format(CDate(.Rows(i).Cells("fechavencimiento").Value.ToString), "yyyy-MM-dd"))
                         End If
 
                         consulta &= "@gtin," & vbCrLf
@@ -563,7 +565,7 @@ Public Class cseSQL
                     _objComando.ExecuteNonQuery()
                     'Tabla de Stock
                     _objComando.CommandText = "SELECT COUNT (cod_alfabeta) FROM prmalotes WHERE nro_sucursal = " & _nro_sucursal & " and cod_alfabeta = @cod_alfabeta and gtin = @gtin and nro_serie = @nro_serie"
-                    subAgregarParametrosLote(_objComando, .Item("cod_alfabeta", i).Value.ToString, .Item("gtin", i).Value.ToString, .Item("nro_serie", i).Value.ToString)
+                    subAgregarParametrosLote(_objComando, .Rows(i).Cells("cod_alfabeta").Value.ToString, .Rows(i).Cells("gtin").Value.ToString, .Rows(i).Cells("nro_serie").Value.ToString)
                     ' A unit with no stock row is skipped, so cancelling never creates stock rows.
                     If CInt(_objComando.ExecuteScalar) > 0 Then
                         'Stock existe, hay q actualizar

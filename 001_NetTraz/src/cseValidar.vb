@@ -809,20 +809,22 @@ Public Class cseValidar
 
                     objMedicamento = New ServiceReference.medicamentosDTO
 
-                    varSerial = objFunciones.fcnDevolverNothing(.Item("numeroserial", i).Value)
-                    varGtin = objFunciones.fcnDevolverNothing(.Item("gtin", i).Value)
+                    ' Rows(i).Cells finds the column whatever the case of its name, which the grids that
+                    ' reach here spell differently; Mono's Item(name, row) only finds an exact match.
+                    varSerial = objFunciones.fcnDevolverNothing(.Rows(i).Cells("numeroserial").Value)
+                    varGtin = objFunciones.fcnDevolverNothing(.Rows(i).Cells("gtin").Value)
 
                     ' Only Nothing is treated as missing. Any other value goes through CDate and
                     ' is sent as dd/MM/yyyy.
-                    If (.Item("fechavencimiento", i).Value Is Nothing) Then
+                    If (.Rows(i).Cells("fechavencimiento").Value Is Nothing) Then
                         varVencimiento = Nothing
                     Else
-                        varVencimiento = Format(CDate(.Item("fechavencimiento", i).Value), "dd/MM/yyyy")
+                        varVencimiento = Format(CDate(.Rows(i).Cells("fechavencimiento").Value), "dd/MM/yyyy")
                     End If
-                    If (.Item("lote", i).Value Is Nothing) Then
+                    If (.Rows(i).Cells("lote").Value Is Nothing) Then
                         varLote = Nothing
                     Else
-                        varLote = .Item("lote", i).Value.ToString
+                        varLote = .Rows(i).Cells("lote").Value.ToString
                     End If
 
                     objMedicamento.gln_origen = _gln_origen

@@ -78,6 +78,9 @@ Partial Class frmRecepcion
         Me.n_factura = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.n_remito = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.f_vencimiento = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.cod_alfabeta = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.NumeroSerial = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.fechavencimiento = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.estado = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.TablaNoConfirmadasBindingSource = New System.Windows.Forms.BindingSource(Me.components)
         Me.DtNoConfirmadosBindingSource1 = New System.Windows.Forms.BindingSource(Me.components)
@@ -482,7 +485,7 @@ Partial Class frmRecepcion
         Me.dgPrincipal.AllowUserToOrderColumns = True
         Me.dgPrincipal.AutoGenerateColumns = False
         Me.dgPrincipal.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.dgPrincipal.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.check, Me.id_transaccion_global, Me.id_transaccion, Me.id_transaccion_validada, Me.observaciones, Me.f_evento, Me.f_transaccion, Me.gtin, Me.lote, Me.nro_serial, Me.nombre, Me.id_detalle_evento, Me.gln_origen, Me.razon_social_origen, Me.n_factura, Me.n_remito, Me.f_vencimiento, Me.estado})
+        Me.dgPrincipal.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.check, Me.id_transaccion_global, Me.id_transaccion, Me.id_transaccion_validada, Me.observaciones, Me.f_evento, Me.f_transaccion, Me.gtin, Me.lote, Me.nro_serial, Me.nombre, Me.id_detalle_evento, Me.gln_origen, Me.razon_social_origen, Me.n_factura, Me.n_remito, Me.f_vencimiento, Me.estado, Me.cod_alfabeta, Me.NumeroSerial, Me.fechavencimiento})
         Me.dgPrincipal.DataSource = Me.TablaNoConfirmadasBindingSource
         Me.dgPrincipal.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgPrincipal.Location = New System.Drawing.Point(3, 3)
@@ -628,6 +631,19 @@ Partial Class frmRecepcion
         Me.estado.Name = "estado"
         Me.estado.ReadOnly = True
         '
+        '
+        'cod_alfabeta, NumeroSerial, fechavencimiento: hidden, under the names that
+        'cseSQL.insSQLEventosProductos reads when a confirmed reception is booked.
+        '
+        Me.cod_alfabeta.DataPropertyName = "cod_alfabeta"
+        Me.cod_alfabeta.Name = "cod_alfabeta"
+        Me.cod_alfabeta.Visible = False
+        Me.NumeroSerial.DataPropertyName = "nro_serial"
+        Me.NumeroSerial.Name = "NumeroSerial"
+        Me.NumeroSerial.Visible = False
+        Me.fechavencimiento.DataPropertyName = "f_vencimiento"
+        Me.fechavencimiento.Name = "fechavencimiento"
+        Me.fechavencimiento.Visible = False
         'TablaNoConfirmadasBindingSource
         '
         Me.TablaNoConfirmadasBindingSource.DataMember = "tablaNoConfirmadas"
@@ -689,6 +705,9 @@ Partial Class frmRecepcion
     Friend WithEvents Label5 As System.Windows.Forms.Label
     Friend WithEvents dtFechaTransDesde As System.Windows.Forms.DateTimePicker
     Friend WithEvents dgPrincipal As System.Windows.Forms.DataGridView
+    Friend WithEvents cod_alfabeta As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents NumeroSerial As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents fechavencimiento As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents DtNoConfirmadosBindingSource As System.Windows.Forms.BindingSource
     Friend WithEvents DtNoConfirmados As NetTraz.dtNoConfirmados
     Friend WithEvents TablaNoConfirmadasBindingSource As System.Windows.Forms.BindingSource

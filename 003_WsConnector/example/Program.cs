@@ -6,7 +6,7 @@ using System.ServiceModel;
 using WsConnector;
 using WsConnector.ServiceReference;
 
-class Program
+public class Program
 {
     static void Show(string operation, webServiceResult result)
     {
@@ -15,7 +15,7 @@ class Program
             Console.WriteLine("  error {0}: {1}", error._c_error, error._d_error);
     }
 
-    static void Main(string[] args)
+    public static void Main(string[] args)
     {
         var client = new WebServiceClient(ServiceClient.CreateMultiFactorAuthenticationBinding(), new EndpointAddress(args[0]));
         client.ClientCredentials.UserName.UserName = args[1];
