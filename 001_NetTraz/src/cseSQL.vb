@@ -60,7 +60,7 @@ Public Class cseSQL
                     ' Maps field 10 to the document type stored for the voucher and for a new
                     ' customer: U stays U, L becomes LC, C becomes CI, and any other value becomes
                     ' U.
-                    Select Case objFunciones.fcnDevolverNull(Split(line, ",")(10).Trim)
+                    Select Case Split(line, ",")(10).Trim
                         Case "U"
                             tipo = "U"
                         Case "L"

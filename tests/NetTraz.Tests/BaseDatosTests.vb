@@ -26,13 +26,14 @@ Public Class BaseDatosTests
         Dim _principal As New frmPrincipal
         _principal.Show()
         _principal.Timer.Enabled = False
-        File.WriteAllText(raiz & "IN/a.in", fcnVenta(_serial, factura, factura))
+        File.WriteAllText(raiz & "IN/a.in", fcnVenta(_serial, factura, factura).Replace(",M,D,", ",M,L,"))
         subInvocar(_principal, "Timer_Tick")
         Assert.True(File.Exists(raiz & "BKP/a.in"))
         Assert.Equal("PEREZ", fcnConsultar("SELECT APELLIDO FROM VTMACOMPROBTRAZABILIDAD WHERE NRO_COMPROBANTE = @p0", factura))
         ' A second sale to the same customer adds no customer.
-        File.WriteAllText(raiz & "IN/c.in", fcnVenta(fcnSerial(), CStr(CLng(factura) + 1), factura))
+        File.WriteAllText(raiz & "IN/c.in", fcnVenta(fcnSerial(), CStr(CLng(factura) + 1), factura).Replace(",M,D,", ",M,L,"))
         subInvocar(_principal, "Timer_Tick")
+        Assert.Equal("LC", fcnConsultar("SELECT TIPO_DOCUMENTO FROM VTMACOMPROBTRAZABILIDAD WHERE NRO_COMPROBANTE = @p0", factura))
         Assert.Equal(1, fcnConsultar("SELECT COUNT(*) FROM MKMACLIENTE WHERE NRO_DOC = @p0", factura))
         Assert.Equal(1, fcnConsultar("SELECT COUNT(*) FROM PRMAEVENTOSPRODUCTO WHERE NRO_SERIE = @p0 AND ID_EVENTO = 111", _serial))
         Assert.Equal(0, fcnStock(_serial))
