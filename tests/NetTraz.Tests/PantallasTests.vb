@@ -87,6 +87,10 @@ Public Class PantallasTests
         _forma.btnBuscar.PerformClick()
         Dim Fila = Function(s As String) _forma.dgPrincipal.Rows.Cast(Of DataGridViewRow).SingleOrDefault(Function(r) CStr(r.Cells("nro_serial").Value) = s)
         Assert.Equal("INFORMADA", Fila(_alertar).Cells("estado").Value)
+        _forma.btnSeleccionar.PerformClick()
+        Assert.True(_forma.dgPrincipal.Rows.Cast(Of DataGridViewRow).All(Function(r) CBool(r.Cells("check").Value)))
+        _forma.btnDesSeleccionar.PerformClick()
+        Assert.False(_forma.dgPrincipal.Rows.Cast(Of DataGridViewRow).Any(Function(r) CBool(r.Cells("check").Value)))
 
         Fila(_confirmar).Cells("check").Value = True
         Using _cerrador As New cseCerrarMensajes
