@@ -40,7 +40,7 @@ Public Class cseAjustesProvider
     Public Overrides Sub SetPropertyValues(ByVal context As SettingsContext, ByVal collection As SettingsPropertyValueCollection)
         Dim _lineas As New List(Of String)
         For Each _valor As SettingsPropertyValue In collection
-            _lineas.Add(_valor.Name & "=" & CStr(_valor.SerializedValue))
+            _lineas.Add(_valor.Name & "=" & CStr(_valor.PropertyValue))
         Next
         IO.File.WriteAllLines(Archivo, _lineas)
     End Sub

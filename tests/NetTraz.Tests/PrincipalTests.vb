@@ -40,6 +40,8 @@ Public Class PrincipalTests
         Ajustes.SetNombreCliente = "FARMACIA " & raiz
         Ajustes.Save()
         Assert.Equal("FARMACIA " & raiz, New NetTraz.My.MySettings().SetNombreCliente)
+        ' A setting the program never changed keeps its default.
+        Assert.Equal("FWDAT", New NetTraz.My.MySettings().setConexionDBDSN)
     End Sub
 
     <Fact>
