@@ -18,6 +18,7 @@ instalar() {
   command -v isql-fb >/dev/null || falta="$falta firebird3.0-server"
   command -v openssl >/dev/null || falta="$falta openssl"
   command -v curl >/dev/null || falta="$falta curl"
+  command -v xdg-open >/dev/null || falta="$falta xdg-utils"
   if [ -n "$falta" ]; then
     apt-get update -qq && DEBIAN_FRONTEND=noninteractive apt-get install -y -qq $falta >/dev/null
   fi

@@ -237,10 +237,11 @@ Public Class frmPrincipal
     Private Sub tsbInstructivo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbInstructivo.Click
         Dim psi As New System.Diagnostics.ProcessStartInfo
         Try
-            ' Shell execute is needed so the PDF opens in the program associated with that file
-            ' type.
+            ' Shell execute opens the PDF in the program associated with that file type; on Unix,
+            ' where Mono's shell execute tries to run the document itself, xdg-open opens it.
             psi.UseShellExecute = True
             psi.FileName = My.Settings.SetCarpetaAdicionales & "Manual del usuario NetTraz.pdf"
+            If Environment.OSVersion.Platform = PlatformID.Unix AndAlso IO.File.Exists(psi.FileName) Then psi = New System.Diagnostics.ProcessStartInfo("xdg-open", """" & psi.FileName & """")
             System.Diagnostics.Process.Start(psi)
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Critical)

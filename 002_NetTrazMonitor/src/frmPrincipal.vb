@@ -105,10 +105,12 @@ Public Class frmPrincipal
 
         Try
             With objProcessStartInfo
-                ' Shell execute opens the PDF with its associated viewer. Any failure is shown in
-                ' a message box.
+                ' Shell execute opens the PDF with its associated viewer; on Unix, where Mono's shell
+                ' execute tries to run the document itself, xdg-open opens it. Any failure is shown
+                ' in a message box.
                 .UseShellExecute = True
                 .FileName = My.Settings.SetCarpetaAdicionales & "Manual del usuario NetTraz.pdf"
+                If Environment.OSVersion.Platform = PlatformID.Unix AndAlso IO.File.Exists(.FileName) Then objProcessStartInfo = New System.Diagnostics.ProcessStartInfo("xdg-open", """" & .FileName & """")
             End With
 
             System.Diagnostics.Process.Start(objProcessStartInfo)

@@ -105,6 +105,10 @@ Public Class PrincipalTests
         Using _cerrador As New cseCerrarMensajes
             subInvocar(_forma, "tsbInstructivo_Click")
             Assert.Equal(1, _cerrador.Cerrados)
+            ' With the manual there, the viewer is started and no error is shown.
+            File.WriteAllText(raiz & "ADIC/Manual del usuario NetTraz.pdf", "%PDF-1.4")
+            subInvocar(_forma, "tsbInstructivo_Click")
+            Assert.Equal(1, _cerrador.Cerrados)
         End Using
 
         ' Without a window manager the window can't be minimized here: it is hidden as Resize does.

@@ -15,6 +15,23 @@ Public Class MonitorTests
         _objeto.GetType().GetMethod(_metodo, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(_objeto, New Object() {Nothing, EventArgs.Empty})
     End Sub
 
+    ''' <summary>
+    ''' Runs the action, closing the message boxes that it opens, and returns how many there were.
+    ''' </summary>
+    Private Function fcnMensajes(ByVal _accion As Action) As Integer
+        Dim _cerrados As Integer
+        Dim _reloj As New Timer With {.Interval = 100, .Enabled = True}
+        AddHandler _reloj.Tick, Sub()
+                                    For Each _forma As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType().Name.Contains("MessageBox")).ToList()
+                                        _forma.Close()
+                                        _cerrados += 1
+                                    Next
+                                End Sub
+        _accion()
+        _reloj.Dispose()
+        Return _cerrados
+    End Function
+
     <Fact>
     Public Sub Inicio_MuestraElLogYCadaRtaNuevaEsUnaLineaConSuIcono()
         Dim _forma As New frmPrincipal
@@ -39,6 +56,11 @@ Public Class MonitorTests
         File.AppendAllText(log, "Log: otra linea" & vbCrLf)
         _forma.tsbRefrescar.PerformClick()
         Assert.Contains("otra linea", _forma.rtbTexto.Text)
+
+        NetTrazMonitor.My.MySettings.Default.SetCarpetaAdicionales = raiz
+        Assert.Equal(1, fcnMensajes(Sub() subInvocar(_forma, "tsbInstructivo_Click")))
+        File.WriteAllText(raiz & "Manual del usuario NetTraz.pdf", "%PDF-1.4")
+        Assert.Equal(0, fcnMensajes(Sub() subInvocar(_forma, "tsbInstructivo_Click")))
         _forma.tsbSalir.PerformClick()
         Assert.True(_forma.IsDisposed)
     End Sub
@@ -49,10 +71,7 @@ Public Class MonitorTests
         _forma.Show()
         Assert.Equal(raiz, _forma.txtCarpetaVentasOUT.Text)
         _forma.txtCarpetaVentasOUT.Text = raiz & "OTRA/"
-        Dim _reloj As New Timer With {.Interval = 100, .Enabled = True}
-        AddHandler _reloj.Tick, Sub() Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType().Name.Contains("MessageBox")).ToList().ForEach(Sub(f) f.Close())
-        _forma.tsbotonGuardar.PerformClick()
-        _reloj.Dispose()
+        Assert.Equal(1, fcnMensajes(Sub() _forma.tsbotonGuardar.PerformClick()))
         Assert.Equal(raiz & "OTRA/", NetTrazMonitor.My.MySettings.Default.setCarpetaVentasRTA)
         _forma.Close()
     End Sub
