@@ -292,7 +292,8 @@ Public Class cseSQL
                                          ByVal nro_transaccion As Long, _
                                          ByVal dgPrincipal As DataGridView, _
                                          ByVal lvEstado As ListView, _
-                                         ByVal _accion_evento As Integer) As Boolean
+                                         ByVal _accion_evento As Integer, _
+                                         Optional ByVal _fila As DataGridViewRow = Nothing) As Boolean
         Dim _objConexiones As New cseConexionesDB
         Dim _objTransaccion As FirebirdSql.Data.FirebirdClient.FbTransaction = Nothing
         Dim _objComando As New FirebirdSql.Data.FirebirdClient.FbCommand
@@ -357,6 +358,8 @@ Public Class cseSQL
             _objComando.ExecuteNonQuery()
             With dgPrincipal
                 For i = 0 To .RowCount - 1
+                    ' With a row given, only that row's unit is booked.
+                    If _fila IsNot Nothing AndAlso .Rows(i) IsNot _fila Then Continue For
                     'Tabla de Lineas de eventos
                     consulta = "INSERT INTO prmaeventosproducto ( "
                     consulta &= "nro_sucursal, "

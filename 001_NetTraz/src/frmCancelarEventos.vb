@@ -18,6 +18,9 @@ Public Class frmCancelarEventos
         ' The table is kept so the provider lookup can read gln and nro_cuit. The query must keep
         ' those column names.
         dtProveedores = objComboBox.fcnCargarProveedores(False, cbxProveedores, Nothing, strSQL)
+        ' Binding the combo showed its first partner before dtProveedores was set, so its GLN and
+        ' CUIT are filled now.
+        cbxProveedores_SelectedValueChanged(Nothing, Nothing)
 
     End Sub
 

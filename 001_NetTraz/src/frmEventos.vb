@@ -61,6 +61,9 @@ Public Class frmEventos
                 dtProveedores = objComboBox.fcnCargarProveedores(True, cbxProveedores, My.Settings.SetCarpetaAdicionales & "PROVEEDORES.CSV", Nothing)
 
             End If
+            ' Binding the combo showed its first partner before dtProveedores was set, so its GLN and
+            ' CUIT are filled now.
+            cbxProveedores_SelectedValueChanged(Nothing, Nothing)
 
             frmPrincipal.tsbProgressBar.Minimum = 0
 

@@ -153,9 +153,9 @@ Public Class frmRecepcion
 
                         miRow.DefaultCellStyle.BackColor = Color.GreenYellow
 
-                        ' The local insert runs only for confirmed rows.
+                        ' The local insert runs only for confirmed rows, each booking its own unit.
                         If My.Settings.SetUsaBaseDeDatos = "S" Then
-                            objSQL.insSQLEventosProductos(miRow.Cells("gln_origen").Value.ToString, Nothing, My.Settings.setGLNorigen, My.Settings.setCUITorigen, miRow.Cells("n_factura").Value.ToString, miRow.Cells("n_remito").Value.ToString, Format(Now, "dd/MM/yyyy"), Format(Now, "HH:mm"), "101", CLng(miRow.Cells("id_transaccion_validada").Value), Me._dgPrincipal, miLista, 1)
+                            objSQL.insSQLEventosProductos(miRow.Cells("gln_origen").Value.ToString, Nothing, My.Settings.setGLNorigen, My.Settings.setCUITorigen, miRow.Cells("n_factura").Value.ToString, miRow.Cells("n_remito").Value.ToString, Format(Now, "dd/MM/yyyy"), Format(Now, "HH:mm"), "101", CLng(miRow.Cells("id_transaccion_validada").Value), Me._dgPrincipal, miLista, 1, miRow)
                         End If
 
                     Else
@@ -191,6 +191,9 @@ Public Class frmRecepcion
         Else
             dtProveedores = objCombo.fcnCargarProveedores(True, cbxProveedores, My.Settings.SetCarpetaAdicionales + "PROVEEDORES.CSV", Nothing)
         End If
+        ' Binding the combo showed its first partner before dtProveedores was set, so its GLN is
+        ' filled now.
+        cbxProveedores_SelectedValueChanged(Nothing, Nothing)
         ' With the pickers unchecked, no date filter is sent until the user ticks one.
         dtFechaOpeDesde.Checked = False
         dtFechaOpeHasta.Checked = False

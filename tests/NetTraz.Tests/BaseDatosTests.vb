@@ -46,6 +46,7 @@ Public Class BaseDatosTests
 
         Dim _cancelar As New frmCancelarEventos
         _cancelar.Show()
+        Assert.Equal(Socio, _cancelar.txtGLNDestino.Text)
         _cancelar.rbVentas.Checked = True
         _cancelar.txtTipoCpbt.Text = "FA"
         _cancelar.txtNumeroCpbt.Text = factura
@@ -120,24 +121,27 @@ Public Class BaseDatosTests
     End Sub
 
     <Fact>
-    Public Sub RecepcionConBase_LaConfirmacionSeRegistra()
-        Dim _serial As String = fcnSerial()
-        Dim _unidad As New medicamentosDTO With {.gtin = "07791234567890", .numero_serial = _serial, .lote = "L1", .vencimiento = "31/12/2030",
-            .id_evento = "1", .f_evento = Format(Now, "dd/MM/yyyy"), .h_evento = "09:00", .gln_origen = Socio, .gln_destino = Farmacia, .n_factura = factura}
-        Assert.True(New ServiceClient(Servicio, "testwservice", "testwservicepass").SendMedicamentos({_unidad}, Socio, "2").return.resultado)
+    Public Sub RecepcionConBase_CadaUnidadConfirmadaSeRegistraUnaVez()
+        Dim _seriales() As String = {fcnSerial(), fcnSerial(), fcnSerial()}
+        Dim _unidades = _seriales.Select(Function(s) New medicamentosDTO With {.gtin = "07791234567890", .numero_serial = s, .lote = "L1", .vencimiento = "31/12/2030",
+            .id_evento = "1", .f_evento = Format(Now, "dd/MM/yyyy"), .h_evento = "09:00", .gln_origen = Socio, .gln_destino = Farmacia, .n_factura = factura}).ToArray()
+        Assert.True(New ServiceClient(Servicio, "testwservice", "testwservicepass").SendMedicamentos(_unidades, Socio, "2").return.resultado)
 
         Dim _forma As New frmRecepcion
         _forma.Show()
-        _forma.cbxProveedores.SelectedIndex = -1
-        _forma.cbxProveedores.SelectedIndex = 0
         _forma.dtFechaTransDesde.Checked = True
         _forma.btnBuscar.PerformClick()
-        _forma.dgPrincipal.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("nro_serial").Value) = _serial).Cells("check").Value = True
+        For Each _serial As String In _seriales.Take(2)
+            _forma.dgPrincipal.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("nro_serial").Value) = _serial).Cells("check").Value = True
+        Next
         Using _cerrador As New cseCerrarMensajes
             _forma.btnConfirmar.PerformClick()
         End Using
-        Assert.Equal(1, fcnConsultar("SELECT COUNT(*) FROM PRMAEVENTOSPRODUCTO WHERE NRO_SERIE = @p0 AND ID_EVENTO = 101", _serial))
-        Assert.Equal(1, fcnStock(_serial))
+        For Each _serial As String In _seriales.Take(2)
+            Assert.Equal(1, fcnConsultar("SELECT COUNT(*) FROM PRMAEVENTOSPRODUCTO WHERE NRO_SERIE = @p0 AND ID_EVENTO = 101", _serial))
+            Assert.Equal(1, fcnStock(_serial))
+        Next
+        Assert.Equal(0, fcnConsultar("SELECT COUNT(*) FROM PRMAEVENTOSPRODUCTO WHERE NRO_SERIE = @p0", _seriales(2)))
         _forma.Close()
     End Sub
 

@@ -40,15 +40,13 @@ Public Class PantallasTests
         File.WriteAllText(raiz & "ADIC/productos.csv", "1234,X,IBUPROFENO 400,3,4,5,6,7,8,07791234567890" & vbLf & "5678,X,AMOXICILINA,3,4,5,6,7,8,07790000000001" & vbLf)
         Dim _eventos As frmEventos = NetTraz.My.MyProject.Forms.frmEventos
         _eventos.Show()
+        Assert.Equal(Socio, _eventos.txtGLNDestino.Text)
         Using _cerrador As New cseCerrarMensajes
             _eventos.tsbEnviar.PerformClick()
             Assert.Equal(1, _cerrador.Cerrados)
         End Using
         _eventos.cboxEventos.SelectedIndex = _eventos.cboxEventos.Items.Cast(Of String).ToList().FindIndex(Function(e) e.StartsWith("105,"))
         Assert.True(_eventos.gboxDestino.Enabled)
-        _eventos.cbxProveedores.SelectedIndex = -1
-        _eventos.cbxProveedores.SelectedIndex = 0
-        Assert.Equal(Socio, _eventos.txtGLNDestino.Text)
 
         _eventos.txtProducto.Text = "IBUP"
         subInvocar(_eventos, "txtProducto_KeyPress", New KeyPressEventArgs(ChrW(13)))
@@ -80,8 +78,6 @@ Public Class PantallasTests
 
         Dim _forma As New frmRecepcion
         _forma.Show()
-        _forma.cbxProveedores.SelectedIndex = -1
-        _forma.cbxProveedores.SelectedIndex = 0
         Assert.Equal(Socio, _forma.txtGLNDestino.Text)
         _forma.dtFechaTransDesde.Checked = True
         _forma.btnBuscar.PerformClick()
