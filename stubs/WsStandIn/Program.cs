@@ -21,7 +21,7 @@ app.Run();
 
 class Unidad
 {
-    public long Id, Global, Evento; public int Estado = 1;   // 1 informed, 3 alerted
+    public long Id, Global, Evento, Asociada; public int Estado = 1;   // 1 informed, 3 alerted; Asociada: the confirmation's number
     public bool Confirmada, Cancelada;
     public string Informador, Origen, Destino, Gtin, Serial, Lote, Vencimiento, FEvento, Factura, Remito;
     public DateTime FTransaccion;
@@ -142,9 +142,11 @@ class Servicio
     XElement Cancelar(string gln, long numero, Func<Unidad, bool> cuales)
     {
         var propias = unidades.Where(u => u.Global == numero && u.Informador == gln && !u.Cancelada && cuales(u)).ToList();
-        if (propias.Count == 0)
+        var confirmadas = unidades.Where(u => u.Confirmada && u.Asociada == numero && u.Destino == gln && cuales(u)).ToList();
+        if (propias.Count + confirmadas.Count == 0)
             return Resultado(null, new[] { ("10", $"La transacción {numero} no existe o ya fue cancelada") });
         propias.ForEach(u => u.Cancelada = true);
+        confirmadas.ForEach(u => { u.Confirmada = false; u.Asociada = 0; });   // a cancelled confirmation leaves the units pending again
         return Resultado(++ultimoNumero, Array.Empty<(string, string)>());
     }
 
@@ -157,7 +159,7 @@ class Servicio
             var u = unidades.FirstOrDefault(x => x.Id == id && x.Destino == gln && !x.Confirmada && !x.Cancelada);
             if (u == null) errores.Add(("11", $"La transacción {id} no existe o no está pendiente para el agente"));
             else if (!Fecha(fecha, out _)) errores.Add(("6", $"Fecha de operación inválida para {id} (dd/MM/yyyy)"));
-            else { u.Confirmada = true; asociada = ++ultimoNumero; }
+            else { u.Confirmada = true; asociada = u.Asociada = ++ultimoNumero; }
         }
         return Resultado(errores.Count == 0 ? asociada : null, errores, "id_transac_asociada");
     }

@@ -121,7 +121,7 @@ Public Class BaseDatosTests
     End Sub
 
     <Fact>
-    Public Sub RecepcionConBase_CadaUnidadConfirmadaSeRegistraUnaVez()
+    Public Sub RecepcionConBase_CadaUnidadConfirmadaSeRegistraUnaVezYSeCancela()
         Dim _seriales() As String = {fcnSerial(), fcnSerial(), fcnSerial()}
         Dim _unidades = _seriales.Select(Function(s) New medicamentosDTO With {.gtin = "07791234567890", .numero_serial = s, .lote = "L1", .vencimiento = "31/12/2030",
             .id_evento = "1", .f_evento = Format(Now, "dd/MM/yyyy"), .h_evento = "09:00", .gln_origen = Socio, .gln_destino = Farmacia, .n_factura = factura}).ToArray()
@@ -142,6 +142,27 @@ Public Class BaseDatosTests
             Assert.Equal(1, fcnStock(_serial))
         Next
         Assert.Equal(0, fcnConsultar("SELECT COUNT(*) FROM PRMAEVENTOSPRODUCTO WHERE NRO_SERIE = @p0", _seriales(2)))
+
+        ' Cancelling the first unit's voucher (event 101, "S") annuls it, takes its stock back down
+        ' and leaves the unit pending again; the second voucher stays as it was.
+        Dim _cancelar As New frmCancelarEventos
+        _cancelar.Show()
+        _cancelar.rbEventos.Checked = True
+        _cancelar.tsbBuscar.PerformClick()
+        Dim _comprobante As Object = fcnConsultar("SELECT ID_COMPROBANTE FROM PRMAEVENTOSPRODUCTO WHERE NRO_SERIE = @p0", _seriales(0))
+        _cancelar.dgMaestro.CurrentCell = _cancelar.dgMaestro.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells("id_comprobante").Value.Equals(_comprobante)).Cells(0)
+        subInvocar(_cancelar, "dgMaestro_Click")
+        Using _cerrador As New cseCerrarMensajes With {.Respuesta = DialogResult.Yes}
+            _cancelar.tsbEnviar.PerformClick()
+        End Using
+        Assert.Equal(0, _cancelar.listEstado.Items.Cast(Of ListViewItem).Count(Function(i) i.ImageIndex = 1))
+        Assert.Equal("S", fcnConsultar("SELECT MAR_ANULADO FROM PRMAEVENTOSPRODUCTO WHERE NRO_SERIE = @p0 AND NRO_TRANSACCION_CAN > 0", _seriales(0)))
+        Assert.Equal(0, fcnStock(_seriales(0)))
+        Assert.Equal("N", fcnConsultar("SELECT MAR_ANULADO FROM PRMAEVENTOSPRODUCTO WHERE NRO_SERIE = @p0", _seriales(1)))
+        Assert.Equal(1, fcnStock(_seriales(1)))
+        _cancelar.Close()
+        _forma.btnBuscar.PerformClick()
+        Assert.Contains(_forma.dgPrincipal.Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells("nro_serial").Value) = _seriales(0))
         _forma.Close()
     End Sub
 

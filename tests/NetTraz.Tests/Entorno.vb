@@ -56,17 +56,19 @@ Friend Module Entorno
     End Function
 
     ''' <summary>
-    ''' Closes every message box that the screen opens while it lives, and counts them.
+    ''' Closes every message box that the screen opens while it lives, and counts them; with a
+    ''' Respuesta, answers each with it instead.
     ''' </summary>
     Public Class cseCerrarMensajes
         Implements IDisposable
         Public Cerrados As Integer
+        Public Respuesta As DialogResult = DialogResult.None
         Private WithEvents _reloj As New Timer With {.Interval = 100, .Enabled = True}
 
         Private Sub _reloj_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles _reloj.Tick
             For Each _forma As Form In Application.OpenForms.Cast(Of Form).ToList()
                 If _forma.GetType().Name.Contains("MessageBox") Then
-                    _forma.Close()
+                    If Respuesta = DialogResult.None Then _forma.Close() Else _forma.DialogResult = Respuesta
                     Cerrados += 1
                 End If
             Next
