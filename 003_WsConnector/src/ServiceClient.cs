@@ -12,13 +12,15 @@ namespace WsConnector
 {
     /// <summary>
     /// Each operation builds a fresh binding, channel factory and channel through GetClient, so a
-    /// changed endpoint or credential only takes effect through a new instance.
+    /// changed endpoint or credential only takes effect through a new instance; the factory, and
+    /// with it the channel, is released when the operation ends.
     /// </summary>
     public class ServiceClient
     {
         private String EndPointAddr = "";
         private String WsUser = "";
         private String WsPass = "";
+        private ChannelFactory<IWebService> factory;
 
         /// <summary>
         /// WsUser and WsPass go into the WS-Security header, while the usr and pass arguments of
@@ -45,6 +47,10 @@ namespace WsConnector
             {
                 throw ex;
             }
+            finally
+            {
+                factory.Abort();
+            }
         }
 
         /**
@@ -64,6 +70,10 @@ namespace WsConnector
             {
                 throw ex;
             }
+            finally
+            {
+                factory.Abort();
+            }
         }
 
         public ServiceReference.sendAlertaTransaccResponse SendAlertaTransac(long[] idTransaccion, string usr, string pass)
@@ -80,6 +90,10 @@ namespace WsConnector
             catch (Exception ex)
             {
                 throw ex;
+            }
+            finally
+            {
+                factory.Abort();
             }
         }
 
@@ -103,6 +117,10 @@ namespace WsConnector
             {
                 throw ex;
             }
+            finally
+            {
+                factory.Abort();
+            }
         }
 
         private ServiceReference.IWebService GetClient()
@@ -112,19 +130,24 @@ namespace WsConnector
             EndpointAddress endpointAddr = new EndpointAddress(EndPointAddr);
 
             IWebService clientEP = ChannelFactory<IWebService>.CreateChannel(binding, endpointAddr);
-            // ServicePointManager is process-wide. This adds one more handler per call, and the
-            // handlers apply to every HTTPS connection in the AppDomain, not only this service.
+            // Not the channel that makes the call: aborting it also releases the factory that
+            // CreateChannel opened for it.
+            ((IClientChannel)clientEP).Abort();
+            // ServicePointManager is process-wide, so the handler is removed before it is added and
+            // stays there once; it applies to every HTTPS connection in the AppDomain, not only
+            // this service.
+            ServicePointManager.ServerCertificateValidationCallback -= new RemoteCertificateValidationCallback(customXertificateValidation);
             ServicePointManager.ServerCertificateValidationCallback += new RemoteCertificateValidationCallback(customXertificateValidation);
             // Also process-wide, and it must be set before the connection opens. On .NET Framework
             // 4.5 the default does not include TLS 1.2.
             ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls12 | SecurityProtocolType.Tls11 | SecurityProtocolType.Tls;
 
-            ChannelFactory<IWebService> factory = new ChannelFactory<IWebService>(binding, EndPointAddr);
+            factory = new ChannelFactory<IWebService>(binding, EndPointAddr);
 
             ChannelFactory<IWebService> myChannelFactory = null;
             IWebService wcfClientWithUserName = null;
 
-            myChannelFactory = new ChannelFactory<IWebService>(binding, endpointAddr);
+            myChannelFactory = factory;
             // These fill the UsernameToken that the UserNameOverTransport element writes, so the
             // password is protected only by TLS.
             myChannelFactory.Credentials.UserName.UserName = WsUser;
@@ -196,6 +219,10 @@ namespace WsConnector
             catch (Exception ex)
             {
                 throw ex;
+            }
+            finally
+            {
+                factory.Abort();
             }
         }
 

@@ -31,6 +31,8 @@ public class ServiceClientTests
         Assert.False(again.resultado);
         Assert.Null(again.codigoTransaccion);
         Assert.Contains("ya fue dispensado", again.errores.Single()._d_error);
+        // Each call leaves a single certificate check behind, not one more every time.
+        Assert.Single(System.Net.ServicePointManager.ServerCertificateValidationCallback.GetInvocationList());
     }
 
     [Fact]
