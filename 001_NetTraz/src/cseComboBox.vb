@@ -108,13 +108,12 @@ Public Class cseComboBox
 
                 Dim comando As New FbCommand
 
-                ' The <> join lists a plan when at least one osmalimites row has a different
-                ' cod_planos, and DISTINCT drops the repeats; with osmalimites empty nothing is
-                ' returned.
+                ' The outer join lists only the plans with no osmalimites row, and DISTINCT drops
+                ' the repeats; with osmalimites empty every matching plan is listed.
                 Dim _sql As String = "Select distinct osmaplanesos.cod_planos, osmaplanesos.nom_planos " + _
-                    "from osmaplanesos inner join osmalimites on (osmaplanesos.cod_planos <> osmalimites.cod_planos) " + _
-                    "Where osmaplanesos.cod_planos like @texto1 or " + _
-                             "osmaplanesos.nom_planos like @texto2"
+                    "from osmaplanesos left join osmalimites on (osmaplanesos.cod_planos = osmalimites.cod_planos) " + _
+                    "Where osmalimites.cod_planos is null and (osmaplanesos.cod_planos like @texto1 or " + _
+                             "osmaplanesos.nom_planos like @texto2)"
 
                 With comando
                     .CommandType = CommandType.Text

@@ -10,7 +10,7 @@ Public Class cseFunciones
         Dim oVar As Boolean = False
 
         If VarType(_var) = VariantType.String Then
-            If _var Is Trim("") Then oVar = True
+            If Trim(_var) = "" Then oVar = True
         End If
         If VarType(_var) = VariantType.Integer Then
             If CInt(_var) = 0 Then oVar = True

@@ -175,10 +175,11 @@ Public Class cseLog
 
                 If _ligado = True Then
 
-                    ' Eleven fields in fixed order, each followed by a comma and written without
-                    ' quoting, with no header line. A comma inside a value such as observaciones
-                    ' adds a field. A cell whose Value is Nothing throws here and ends the export.
-                    linea = row.Cells("n_factura").Value.ToString() & "," & row.Cells("n_remito").Value.ToString() & "," & row.Cells("gln_origen").Value.ToString() & "," & row.Cells("razon_social_origen").Value.ToString() & "," & row.Cells("f_transaccion").Value.ToString() & "," & row.Cells("gtin").Value.ToString() & "," & row.Cells("lote").Value.ToString() & "," & row.Cells("nro_serial").Value.ToString() & "," & row.Cells("id_transaccion").Value.ToString() & "," & row.Cells("id_transaccion_validada").Value.ToString() & "," & row.Cells("observaciones").Value.ToString() & ","
+                    ' Eleven fields in fixed order, each followed by a comma, with no header line.
+                    ' The free-text ones, the partner's name and observaciones, go through
+                    ' fcnCampoCSV, so a comma inside them adds no field. A cell whose Value is
+                    ' Nothing throws here and ends the export.
+                    linea = row.Cells("n_factura").Value.ToString() & "," & row.Cells("n_remito").Value.ToString() & "," & row.Cells("gln_origen").Value.ToString() & "," & fcnCampoCSV(row.Cells("razon_social_origen").Value.ToString()) & "," & row.Cells("f_transaccion").Value.ToString() & "," & row.Cells("gtin").Value.ToString() & "," & row.Cells("lote").Value.ToString() & "," & row.Cells("nro_serial").Value.ToString() & "," & row.Cells("id_transaccion").Value.ToString() & "," & row.Cells("id_transaccion_validada").Value.ToString() & "," & fcnCampoCSV(row.Cells("observaciones").Value.ToString()) & ","
 
                     Me.fArchivoEscribir.WriteLine(linea)
                 End If
@@ -194,6 +195,15 @@ Public Class cseLog
             Me.fArchivoEscribir.Close()
         End Try
 
+    End Function
+
+    ''' <summary>
+    ''' A value holding a comma or a quote goes between quotes, its quotes doubled, so it stays one
+    ''' CSV field; any other value is returned as it is.
+    ''' </summary>
+    Private Function fcnCampoCSV(ByVal _valor As String) As String
+        If _valor.Contains(",") Or _valor.Contains("""") Then Return """" & _valor.Replace("""", """""") & """"
+        Return _valor
     End Function
 
     Public Function fcnEscribirArchivoIN(ByVal _nombre_archivo As String, ByVal _primerlinea As String, ByVal _dgprincipal As DataGridView) As Boolean

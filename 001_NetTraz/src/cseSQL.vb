@@ -222,8 +222,9 @@ Public Class cseSQL
             ' back the header, the new customer and every unit of that file.
             _objTransaccion.Commit()
         Catch ex As FirebirdSql.Data.FirebirdClient.FbException
-            ' Only a Firebird error rolls back here; the message keeps the provider's full text.
-            _objTransaccion.Rollback()
+            ' Only a Firebird error rolls back here, once a transaction was begun; the message
+            ' keeps the provider's full text.
+            If _objTransaccion IsNot Nothing Then _objTransaccion.Rollback()
             Throw New Exception(ex.ToString())
         Catch ex As Exception
             Throw New Exception("Error inesperado: " & ex.ToString)
@@ -439,7 +440,7 @@ Public Class cseSQL
             End With
             _objTransaccion.Commit()
         Catch ex As FirebirdSql.Data.FirebirdClient.FbException
-            _objTransaccion.Rollback()
+            If _objTransaccion IsNot Nothing Then _objTransaccion.Rollback()
             Throw New Exception(ex.ToString())
         Catch ex As Exception
             Throw New Exception("Error inesperado: " & ex.ToString)
@@ -456,10 +457,10 @@ Public Class cseSQL
                                      ByVal _tipocomprobante As String, _
                                      ByVal _nrocomprobante As String) As DataTable
 
-        ' The range runs from 00:00:01 on the first day to 23:59:00 on the last, so a timestamp at
-        ' exactly midnight or in the final minute falls outside it.
-        Dim desde As String = _fecha_desde.ToString("yyyy-MM-dd 00:00:01")
-        Dim hasta As String = _fecha_hasta.ToString("yyyy-MM-dd 23:59:00")
+        ' The range runs from midnight on the first day to 23:59:59 on the last, so both whole
+        ' days are inside it.
+        Dim desde As String = _fecha_desde.ToString("yyyy-MM-dd 00:00:00")
+        Dim hasta As String = _fecha_hasta.ToString("yyyy-MM-dd 23:59:59")
         Dim tblLaboratorios As New DataTable
 
         Using _Conexion As New FirebirdSql.Data.FirebirdClient.FbConnection(My.Settings.setConexionDAT)
@@ -584,7 +585,7 @@ Public Class cseSQL
             End With
             _objTransaccion.Commit()
         Catch ex As FirebirdSql.Data.FirebirdClient.FbException
-            _objTransaccion.Rollback()
+            If _objTransaccion IsNot Nothing Then _objTransaccion.Rollback()
             Throw New Exception(ex.ToString())
         Catch ex As Exception
             Throw New Exception("Error inesperado: " & ex.ToString)

@@ -13,7 +13,7 @@ Public MustInherit Class cseTransportBindingElement
             Return Me.value
         End Get
         Set(ByVal value As Long)
-            value = s.MaxReceivedMessageSize
+            Me.value = value
         End Set
     End Property
     Public Sub New(ByVal c As cseTransportBindingElement)

@@ -433,8 +433,9 @@ Public Class cseValidar
 
         Catch ex As Exception
 
-            ' On a parse failure the event file is deleted, not renamed as the dispensing loader
-            ' does.
+            ' On a parse failure the event file is closed and deleted, not renamed as the
+            ' dispensing loader does.
+            fArchivoAleer.Close()
             fcnEliminarArchivo(_path_archivo & _nombre_archivo)
             Throw New Exception(ex.ToString)
 
@@ -650,9 +651,9 @@ Public Class cseValidar
 
                 _codigo_transaccion = objMedicamentoResult.codigoTransaccion
 
-                ' When the factura is 0, the remito is shown in its place. The string is compared
-                ' numerically here.
-                objLog.fcnMostrarEstado(_lvEstado, "Id. Evento: " & _id_evento & " Fact./Remito: " & If(_nro_factura = 0, _nro_remito, _nro_factura) & " Tran. Nº: " & _codigo_transaccion, 0)
+                ' When the factura is 0, the remito is shown in its place. Val reads an empty or
+                ' non-numeric factura as 0.
+                objLog.fcnMostrarEstado(_lvEstado, "Id. Evento: " & _id_evento & " Fact./Remito: " & If(Val(_nro_factura) = 0, _nro_remito, _nro_factura) & " Tran. Nº: " & _codigo_transaccion, 0)
 
                 Estado = "APROBADO"
                 bRetorno = True
@@ -686,12 +687,12 @@ Public Class cseValidar
                     Errores &= Fila._c_error.ToString & " - " & Fila._d_error.ToString & vbNewLine
                 Next
 
-                objLog.fcnMostrarEstado(_lvEstado, "Id. Evento: " & _id_evento & " Fact./Remito: " & If(_nro_factura = 0, _nro_remito, _nro_factura) & " Error: " & Errores, 1)
+                objLog.fcnMostrarEstado(_lvEstado, "Id. Evento: " & _id_evento & " Fact./Remito: " & If(Val(_nro_factura) = 0, _nro_remito, _nro_factura) & " Error: " & Errores, 1)
                 Estado = "ERROR"
                 bRetorno = False
             Else
                 If objMedicamentoResult.resultado = False Then
-                    objLog.fcnMostrarEstado(_lvEstado, "Id. Evento: " & _id_evento & " Fact./Remito: " & If(_nro_factura = 0, _nro_remito, _nro_factura) & " No se recibio respuesta del WS.", 1)
+                    objLog.fcnMostrarEstado(_lvEstado, "Id. Evento: " & _id_evento & " Fact./Remito: " & If(Val(_nro_factura) = 0, _nro_remito, _nro_factura) & " No se recibio respuesta del WS.", 1)
                     Estado = "ERROR"
                     bRetorno = False
                 Else
@@ -1034,8 +1035,8 @@ Public Class cseValidar
             Respuesta = servicioClient.SendCancelacTransac(_cod_transaccion, UserAgente, PassAgente)
             objResultado = Respuesta.return
 
-            ' Cancellation counts as done whenever a transaction code comes back; resultado is not
-            ' checked here.
+            ' Cancellation counts as done whenever a transaction code comes back, and only then;
+            ' resultado is not checked here.
             If objResultado.codigoTransaccion <> "" Then
 
                 _codigo_transaccion = objResultado.codigoTransaccion
@@ -1071,9 +1072,12 @@ Public Class cseValidar
                 objLog.fcnMostrarEstado(_listview, Errores, 1)
                 Estado = "ERROR"
                 bRetorno = False
-            Else
+            ElseIf _codigo_transaccion <> 0 Then
                 Errores = "No se registraron errores."
                 bRetorno = True
+            Else
+                ' Neither a transaction code nor errors came back, so nothing was cancelled.
+                Estado = "ERROR"
             End If
 
             Return bRetorno
@@ -1129,9 +1133,12 @@ Public Class cseValidar
                 objLog.fcnMostrarEstado(_listview, Errores, 1)
                 Estado = "ERROR"
                 bRetorno = False
-            Else
+            ElseIf _codigo_transaccion <> 0 Then
                 Errores = "No se registraron errores."
                 bRetorno = True
+            Else
+                ' Neither a transaction code nor errors came back, so nothing was cancelled.
+                Estado = "ERROR"
             End If
 
             ' The response for a cancellation from a file goes to the sales RTA folder under the
@@ -1268,9 +1275,10 @@ Public Class cseValidar
     End Function
 
     ''' <summary>
-    ''' There is no pass limit here. Any character that does not start 01, 17 or 21 is dropped one
-    ''' at a time, so the string always shrinks and the loop always ends. The expiry is skipped, not
-    ''' returned, and the lot's characters are dropped the same way.
+    ''' There is no pass limit here. Any character that does not start 01, 10, 17 or 21 is dropped
+    ''' one at a time, so the string always shrinks and the loop always ends. The expiry is skipped,
+    ''' not returned, and so is the lot, up to the group separator (Chr(29)) that ends it; without
+    ''' one, only its AI is dropped and its characters then go one at a time.
     ''' </summary>
     Public Function fcnLeerDatamatrixGenerico(_codigo As String, ByRef _gtin As String, ByRef _numeroserie As String) As Boolean
 
@@ -1289,6 +1297,9 @@ Public Class cseValidar
 
                 Case "17"
                     _codigo = _codigo.Remove(0, 8)
+
+                Case "10"
+                    _codigo = _codigo.Remove(0, If(_codigo.IndexOf(Chr(29)) > 0, _codigo.IndexOf(Chr(29)) + 1, 2))
 
                 Case "21"
                     _numeroserie = Mid(_codigo, 3, _codigo.Length)

@@ -33,7 +33,7 @@ Public Class frmPrincipal
         Else
             tsdEventos.Visible = True
             tsdCancelar.Visible = True
-            ToolStripSeparator1.Visible = False
+            ToolStripSeparator1.Visible = True
         End If
 
         With listPrincipal

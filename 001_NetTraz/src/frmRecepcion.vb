@@ -21,7 +21,8 @@ Public Class frmRecepcion
         Dim P_Pass_WS As String = My.Settings.setPasswordWS
         Dim datos As New dtNoConfirmados
         ' Int64 cannot hold Nothing, so this starts at 0. It stays 0 only if neither radio button
-        ' is checked. Otherwise it becomes -1 for Informada and 1 for Alertada.
+        ' is checked. Otherwise it is the state asked for: 1 for Informada, as the result mapping
+        ' below reads it, and 3 for Alertada.
         Dim id_estado As Int64 = Nothing
 
         If txtGLNDestino.Text.Trim = "" Then
@@ -36,9 +37,9 @@ Public Class frmRecepcion
         Me.Refresh()
 
         If rbInformada.Checked = True Then
-            id_estado = -1
-        ElseIf rbAlertada.Checked = True Then
             id_estado = 1
+        ElseIf rbAlertada.Checked = True Then
+            id_estado = 3
         End If
 
         Try

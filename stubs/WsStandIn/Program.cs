@@ -72,7 +72,7 @@ class Servicio
                         && Filtro(Arg(3), u.Informador) && Filtro(Arg(4), u.Origen) && Filtro(Arg(5), u.Destino) && Filtro(Arg(6), u.Gtin)
                         && (Num(7) == -1 || Num(7) == u.Evento) && Fechas(Arg(8), Arg(9), u.FEvento) && Fechas(Arg(10), Arg(11), u.FTransaccion.ToString("dd/MM/yyyy"))
                         && Fechas(Arg(12), Arg(13), u.Vencimiento) && (Num(14) == -1 || Arg(14) == u.Remito) && (Num(15) == -1 || Arg(15) == u.Factura)
-                        && (Num(16) == -1 || Num(16) == 1 && u.Estado == 3))),   // the caller's filter 1 is "alerted"
+                        && (Num(16) == -1 || Num(16) == u.Estado))),   // the state asked for: 1 informed, 3 alerted
                     "getEnviosPropiosAlertados" => Listar(unidades.Where(u => u.Informador == gln && u.Estado == 3)),
                     _ => null
                 };

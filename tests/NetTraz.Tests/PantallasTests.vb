@@ -65,6 +65,12 @@ Public Class PantallasTests
         Assert.True(New cseValidar().fcnValidarEventos(Farmacia, "20000000001", Socio, "30000000007", "77", "0", Format(Now, "dd/MM/yyyy"), "10:30", _eventos.dgPrincipal, "105", _eventos.listEstado, -1, Socio))
         Assert.True(File.Exists(raiz & "EVBKP/10577" & Socio & ".BKP"))
         Assert.StartsWith("APROBADO,", File.ReadAllLines(raiz & "EVRTA/10577" & Socio & ".RTA")(0))
+        ' With the invoice box left empty, the delivery note names the event and the files are kept.
+        _eventos.dgPrincipal.Item("NumeroSerial", 0).Value = fcnSerial()
+        Assert.True(New cseValidar().fcnValidarEventos(Farmacia, "20000000001", Socio, "30000000007", "", "5", Format(Now, "dd/MM/yyyy"), "10:30", _eventos.dgPrincipal, "105", _eventos.listEstado, -1, Socio))
+        Assert.Contains("Fact./Remito: 5 ", _eventos.listEstado.Items(_eventos.listEstado.Items.Count - 1).SubItems(1).Text)
+        Assert.True(File.Exists(raiz & "EVBKP/105" & Socio & ".BKP"))
+        Assert.StartsWith("APROBADO,", File.ReadAllLines(raiz & "EVRTA/105" & Socio & ".RTA")(0))
         _eventos.Close()
     End Sub
 
@@ -89,12 +95,16 @@ Public Class PantallasTests
         Assert.False(_forma.dgPrincipal.Rows.Cast(Of DataGridViewRow).Any(Function(r) CBool(r.Cells("check").Value)))
 
         Fila(_confirmar).Cells("check").Value = True
+        Fila(_confirmar).Cells("razon_social_origen").Value = "DROGUERIA SUR, S.A."
         Using _cerrador As New cseCerrarMensajes
             _forma.btnConfirmar.PerformClick()
             Assert.Equal(1, _cerrador.Cerrados)
         End Using
         Assert.Equal(Color.GreenYellow, Fila(_confirmar).DefaultCellStyle.BackColor)
-        Assert.Contains(_confirmar, File.ReadAllText(Directory.GetFiles(raiz & "EVRTA", "*.COF").Single()))
+        Dim _cof As String = File.ReadAllText(Directory.GetFiles(raiz & "EVRTA", "*.COF").Single())
+        Assert.Contains(_confirmar, _cof)
+        ' A name holding a comma stays one field.
+        Assert.Contains(",""DROGUERIA SUR, S.A."",", _cof)
 
         Fila(_confirmar).Cells("check").Value = False
         Fila(_alertar).Cells("check").Value = True
@@ -105,6 +115,10 @@ Public Class PantallasTests
 
         _forma.btnBuscar.PerformClick()
         Assert.Null(Fila(_confirmar))
+        ' "Informada" lists the units not alerted; "Alertada" the alerted ones.
+        Assert.Null(Fila(_alertar))
+        _forma.rbAlertada.Checked = True
+        _forma.btnBuscar.PerformClick()
         Assert.Equal("ALERTADA", Fila(_alertar).Cells("estado").Value)
 
         _forma.txtGLNDestino.Text = ""
