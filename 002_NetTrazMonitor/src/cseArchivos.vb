@@ -33,10 +33,11 @@ Public Class cseArchivos
         Try
             ' The name is joined to setCarpetaVentasIN with no separator, so the setting must end
             ' in "\". For example "C:\IN\" & "a.xml" gives "C:\IN\a.xml". Load replaces whatever
-            ' fArchivoXml held before.
-            Dim _archivo As New FileStream(My.Settings.setCarpetaVentasIN & _nombrearchivo, FileMode.Open, FileAccess.Read)
-            fArchivoXml.Load(_archivo)
-            _archivo.Close()
+            ' fArchivoXml held before; the file is closed even when Load fails.
+            Using _archivo As New FileStream(My.Settings.setCarpetaVentasIN & _nombrearchivo, FileMode.Open, FileAccess.Read)
+                fArchivoXml.Load(_archivo)
+                _archivo.Close()
+            End Using
         Catch ex As Exception
             Throw New Exception(ex.ToString)
         End Try
@@ -55,14 +56,14 @@ Public Class cseArchivos
     Public Function fcnLeerAtributos(ByVal _xmlnodo As XmlNode, ByVal _nombreatributo As String, ByVal _valorxdefecto As String) As String
         Dim _valor As String = ""
         Try
-            ' An absent attribute makes GetNamedItem return Nothing, and reading Value then raises
-            ' an exception.
-            _valor = _xmlnodo.Attributes.GetNamedItem(_nombreatributo).Value
+            ' An absent attribute (GetNamedItem returns Nothing) or an empty value gives the
+            ' default.
+            If _xmlnodo.Attributes.GetNamedItem(_nombreatributo) IsNot Nothing Then _valor = _xmlnodo.Attributes.GetNamedItem(_nombreatributo).Value
+            If (_valor = "") Then _valor = _valorxdefecto
             Return _valor
         Catch ex As Exception
             Throw New Exception(ex.ToString)
         Finally
-            If (_valor = "") Then _valor = _valorxdefecto
         End Try
     End Function
 
@@ -282,8 +283,9 @@ Public Class cseArchivos
 
     'Dado un archivo .ZIP se descomprime en la ruta especificada
     Public Function fcnDescomprimir(ByVal _carpeta As String, Optional ByVal _carpetayarchivozip As String = "", Optional ByVal _eliminar As Boolean = False, Optional ByVal _renombrar As Boolean = False) As String
-        ' A path not ending in ".zip" is treated as a folder, and its first *.zip is used. This
-        ' happens before the Try, so its errors are not wrapped.
+        ' A path not ending in ".zip" is treated as a folder, and its first *.zip is used; an empty
+        ' one is the working directory. This happens before the Try, so its errors are not wrapped.
+        If _carpetayarchivozip = "" Then _carpetayarchivozip = ".\"
         If Not _carpetayarchivozip.ToLower.EndsWith(".zip") Then
             _carpetayarchivozip = IO.Directory.GetFiles(_carpetayarchivozip, "*.zip")(0)
         End If
@@ -346,6 +348,9 @@ Public Class cseArchivos
             ' The path of the last entry written. An archive with no entries returns "".
             Return _ficheroNom
         Catch ex As Exception
+            ' The archive and the file being written are closed before the error goes on.
+            _zip.Close()
+            If salida IsNot Nothing Then salida.Close()
             Throw New Exception(ex.ToString)
         End Try
     End Function
@@ -358,14 +363,18 @@ Public Class cseArchivos
         Dim contentArray As ZipEntry() = Nothing
         Dim cont As Integer = -1
         Dim Entrada As ZipEntry
-        Entrada = Conten.GetNextEntry()
-        Do While Not IsNothing(Entrada)
-            cont += 1
-            ReDim Preserve contentArray(cont)
-            contentArray(cont) = Entrada
+        Try
             Entrada = Conten.GetNextEntry()
-        Loop
-        Conten.Close()
+            Do While Not IsNothing(Entrada)
+                cont += 1
+                ReDim Preserve contentArray(cont)
+                contentArray(cont) = Entrada
+                Entrada = Conten.GetNextEntry()
+            Loop
+        Finally
+            ' Also when a corrupt archive makes GetNextEntry throw.
+            Conten.Close()
+        End Try
         Return contentArray
     End Function
 #End Region

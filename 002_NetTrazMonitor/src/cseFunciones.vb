@@ -10,7 +10,7 @@ Public Class cseFunciones
         Dim _vacio As Boolean = False
 
         If VarType(_var) = VariantType.String Then
-            If _var Is Trim("") Then
+            If Trim(_var) = "" Then
                 _vacio = True
             End If
         End If
@@ -86,15 +86,15 @@ Public Class cseFunciones
 #Region "Funciones Strings"
 
     ''' <summary>
-    ''' "abc" gives "'abc'", while empty or Nothing gives the bare word Null, ready to drop into a
-    ''' SQL statement.
+    ''' "abc" gives "'abc'", with any quote inside doubled, while empty or Nothing gives the bare
+    ''' word Null, ready to drop into a SQL statement.
     ''' </summary>
     Public Function fcnDevolverNull(ByVal _string As String) As String
 
         If String.IsNullOrEmpty(_string) Then
             Return "Null"
         Else
-            Return "'" & _string & "'"
+            Return "'" & _string.Replace("'", "''") & "'"
         End If
 
     End Function

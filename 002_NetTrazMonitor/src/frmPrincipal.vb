@@ -6,9 +6,10 @@ Public Class frmPrincipal
 
     Private WithEvents mNotifyIcon As New NotifyIcon
     ''' <summary>
-    ''' Starts at 0, so the first tick scans the folder as soon as it holds any file.
+    ''' The folder's file list at the last scan. It starts empty, so the first tick scans the folder
+    ''' as soon as it holds any file.
     ''' </summary>
-    Dim _tamano_carpeta As Long = 0
+    Dim _archivos_carpeta As String = ""
     Dim objFunciones As New cseFunciones
     Dim objArchivos As New cseArchivos
     Dim objLog As New cseLog
@@ -63,10 +64,11 @@ Public Class frmPrincipal
         Dim infoArchivo As FileInfo
         Try
             '-------------------------------------------------
-            ' Solo procesar si cambia la cantidad de archivos
+            ' Solo procesar si cambia la lista de archivos
             '-------------------------------------------------
-            If Directory.GetFiles(My.Settings.setCarpetaVentasRTA).Length <> _tamano_carpeta Then
-                _tamano_carpeta = Directory.GetFiles(My.Settings.setCarpetaVentasRTA).Length
+            If String.Join("|", Directory.GetFiles(My.Settings.setCarpetaVentasRTA)) <> _archivos_carpeta Then
+                _archivos_carpeta = String.Join("|", Directory.GetFiles(My.Settings.setCarpetaVentasRTA))
+                Dim _marca As DateTime = _FechaCreacion
                 '---------------------------------------------
                 ' Recorrer la carpeta
                 ' Buscar Archivos RTA
@@ -75,13 +77,13 @@ Public Class frmPrincipal
                     infoArchivo = New FileInfo(strArchivo)
                     ' Lowercasing the extension lets ".RTA" match too.
                     If infoArchivo.Extension.ToLower = ".rta" Then
-                        ' Only .rta files created after the last processed one pass. The mark
-                        ' starts at form creation, so files already there at startup are never
-                        ' processed.
-                        If infoArchivo.CreationTime > _FechaCreacion Then
-                            ' Moving the mark forward stops the same file from being processed
-                            ' again on later scans.
-                            _FechaCreacion = infoArchivo.CreationTime
+                        ' Only .rta files created after the newest one of the scans before pass,
+                        ' whatever order the folder lists them in. The mark starts at form
+                        ' creation, so files already there at startup are never processed.
+                        If infoArchivo.CreationTime > _marca Then
+                            ' Moving the mark forward to the newest file stops the same files from
+                            ' being processed again on later scans.
+                            If infoArchivo.CreationTime > _FechaCreacion Then _FechaCreacion = infoArchivo.CreationTime
                             objPrincipal.fcnBuscarEstadoTansaccion(My.Settings.setCarpetaVentasRTA & infoArchivo.Name, listEstado)
                             ' The log is reloaded after each processed file so the Log tab shows
                             ' its result.

@@ -66,6 +66,33 @@ Public Class MonitorTests
     End Sub
 
     <Fact>
+    Public Sub Vigilancia_NingunaRtaNuevaSePierdeYUnErrorEsUnaLinea()
+        Dim _forma As New frmPrincipal
+        _forma.Show()
+        _forma.Timer.Enabled = False
+        ' Several answers between two ticks are all read, whatever order the folder lists them in.
+        For Each _nombre As String In {"e", "d", "c", "b", "a"}
+            Threading.Thread.Sleep(20)
+            File.WriteAllText(raiz & _nombre & ".RTA", "APROBADO," & _nombre)
+        Next
+        subInvocar(_forma, "Timer_Tick")
+        Assert.Equal(5, _forma.listEstado.Items.Count)
+
+        ' One answer gone and a new one come between two ticks: the new one is still read.
+        File.Delete(raiz & "a.RTA")
+        Threading.Thread.Sleep(20)
+        File.WriteAllText(raiz & "f.RTA", "ERROR,0")
+        subInvocar(_forma, "Timer_Tick")
+        Assert.StartsWith("[f.RTA]", _forma.listEstado.Items(5).SubItems(1).Text)
+
+        ' A folder that is gone is an error line, not a stop.
+        NetTrazMonitor.My.MySettings.Default.setCarpetaVentasRTA = raiz & "no-existe/"
+        subInvocar(_forma, "Timer_Tick")
+        Assert.Equal(1, _forma.listEstado.Items(6).ImageIndex)
+        _forma.Close()
+    End Sub
+
+    <Fact>
     Public Sub Configuracion_MuestraYGuardaLasCarpetas()
         Dim _forma As New frmConfiguracion
         _forma.Show()
