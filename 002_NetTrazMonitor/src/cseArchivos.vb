@@ -36,7 +36,6 @@ Public Class cseArchivos
             ' fArchivoXml held before; the file is closed even when Load fails.
             Using _archivo As New FileStream(My.Settings.setCarpetaVentasIN & _nombrearchivo, FileMode.Open, FileAccess.Read)
                 fArchivoXml.Load(_archivo)
-                _archivo.Close()
             End Using
         Catch ex As Exception
             Throw New Exception(ex.ToString)
@@ -58,7 +57,7 @@ Public Class cseArchivos
         Try
             ' An absent attribute (GetNamedItem returns Nothing) or an empty value gives the
             ' default.
-            If _xmlnodo.Attributes.GetNamedItem(_nombreatributo) IsNot Nothing Then _valor = _xmlnodo.Attributes.GetNamedItem(_nombreatributo).Value
+            _valor = _xmlnodo.Attributes.GetNamedItem(_nombreatributo)?.Value
             If (_valor = "") Then _valor = _valorxdefecto
             Return _valor
         Catch ex As Exception

@@ -66,8 +66,9 @@ Public Class frmPrincipal
             '-------------------------------------------------
             ' Solo procesar si cambia la lista de archivos
             '-------------------------------------------------
-            If String.Join("|", Directory.GetFiles(My.Settings.setCarpetaVentasRTA)) <> _archivos_carpeta Then
-                _archivos_carpeta = String.Join("|", Directory.GetFiles(My.Settings.setCarpetaVentasRTA))
+            Dim _archivos As String = String.Join("|", Directory.GetFiles(My.Settings.setCarpetaVentasRTA))
+            If _archivos <> _archivos_carpeta Then
+                _archivos_carpeta = _archivos
                 Dim _marca As DateTime = _FechaCreacion
                 '---------------------------------------------
                 ' Recorrer la carpeta
