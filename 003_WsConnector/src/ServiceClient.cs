@@ -40,8 +40,7 @@ namespace WsConnector
             try
             {
                 ServiceReference.sendMedicamentos request = new ServiceReference.sendMedicamentos(medicamentos, usr, pass);
-                ServiceReference.sendMedicamentosResponse response = ep.sendMedicamentos(request);
-                return response;
+                return ep.sendMedicamentos(request);
             }
             catch(Exception ex)
             {
@@ -63,8 +62,7 @@ namespace WsConnector
             try
             {
                 ServiceReference.sendCancelacTransacc request = new ServiceReference.sendCancelacTransacc(idTransaccion, usr, pass);
-                ServiceReference.sendCancelacTransaccResponse response = ep.sendCancelacTransacc(request);
-                return response;
+                return ep.sendCancelacTransacc(request);
             }
             catch (Exception ex)
             {
@@ -84,8 +82,7 @@ namespace WsConnector
                 // The generated constructor takes usr and pass before the ids here, unlike
                 // SendCancelacTransac, so keep this argument order when regenerating.
                 ServiceReference.sendAlertaTransacc request = new ServiceReference.sendAlertaTransacc(usr, pass,idTransaccion) ;
-                ServiceReference.sendAlertaTransaccResponse response = ep.sendAlertaTransacc(request);
-                return response;
+                return ep.sendAlertaTransacc(request);
             }
             catch (Exception ex)
             {
@@ -110,8 +107,7 @@ namespace WsConnector
                 ServiceReference.getTransaccionesNoConfirmadas request = new ServiceReference.getTransaccionesNoConfirmadas(usr, pass, idTransaccion, GLNInformador,
                     GLNOrigen, GLNDestino, GTIN, idEvento, fechaOpeDesde, fechaOpeHasta, fechaTranDesde, fechaTranHasta,
                     fechaVencimientoDesde, fechaVencimientoHasta, nroRemito, nroFactura, estadoTransaccion);
-                ServiceReference.getTransaccionesNoConfirmadasResponse response = ep.getTransaccionesNoConfirmadas(request);
-                return response;
+                return ep.getTransaccionesNoConfirmadas(request);
             }
             catch (Exception ex)
             {
@@ -136,25 +132,20 @@ namespace WsConnector
             // ServicePointManager is process-wide, so the handler is removed before it is added and
             // stays there once; it applies to every HTTPS connection in the AppDomain, not only
             // this service.
-            ServicePointManager.ServerCertificateValidationCallback -= new RemoteCertificateValidationCallback(customXertificateValidation);
-            ServicePointManager.ServerCertificateValidationCallback += new RemoteCertificateValidationCallback(customXertificateValidation);
+            ServicePointManager.ServerCertificateValidationCallback -= new RemoteCertificateValidationCallback(customCertificateValidation);
+            ServicePointManager.ServerCertificateValidationCallback += new RemoteCertificateValidationCallback(customCertificateValidation);
             // Also process-wide, and it must be set before the connection opens. On .NET Framework
             // 4.5 the default does not include TLS 1.2.
             ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls12 | SecurityProtocolType.Tls11 | SecurityProtocolType.Tls;
 
             factory = new ChannelFactory<IWebService>(binding, EndPointAddr);
 
-            ChannelFactory<IWebService> myChannelFactory = null;
-            IWebService wcfClientWithUserName = null;
-
-            myChannelFactory = factory;
             // These fill the UsernameToken that the UserNameOverTransport element writes, so the
             // password is protected only by TLS.
-            myChannelFactory.Credentials.UserName.UserName = WsUser;
-            myChannelFactory.Credentials.UserName.Password = WsPass;
-            wcfClientWithUserName = myChannelFactory.CreateChannel();
+            factory.Credentials.UserName.UserName = WsUser;
+            factory.Credentials.UserName.Password = WsPass;
 
-            return wcfClientWithUserName;
+            return factory.CreateChannel();
         }
 
         public static Binding CreateMultiFactorAuthenticationBinding()
@@ -199,12 +190,11 @@ namespace WsConnector
             return binding;
         }
 
-        private static bool customXertificateValidation(object sender, X509Certificate cert, X509Chain chain, SslPolicyErrors error)
+        private static bool customCertificateValidation(object sender, X509Certificate cert, X509Chain chain, SslPolicyErrors error)
         {
             // A certificate is accepted only when there are no SSL policy errors, that is, it has
             // a valid chain, a matching name and is available.
-            bool hasErrorFlag = error != SslPolicyErrors.None;
-            return !hasErrorFlag;
+            return error == SslPolicyErrors.None;
         }
 
         public ServiceReference.sendConfirmaTransaccResponse sendConfirmaTransac(confirmacionTransaccionDTO[] confirmacionTransac, string usr, string pass)
@@ -213,8 +203,7 @@ namespace WsConnector
             try
             {
                 ServiceReference.sendConfirmaTransacc request = new ServiceReference.sendConfirmaTransacc(usr, pass , confirmacionTransac);
-                ServiceReference.sendConfirmaTransaccResponse response = ep.sendConfirmaTransacc(request);
-                return response;
+                return ep.sendConfirmaTransacc(request);
             }
             catch (Exception ex)
             {
