@@ -2,7 +2,7 @@ Imports ICSharpCode.SharpZipLib
 Imports System.IO
 Imports System.Xml
 Imports ICSharpCode.SharpZipLib.Zip
-Imports ICSharpCode.SharpZipLib.Checksums
+Imports ICSharpCode.SharpZipLib.Checksum
 ''' <summary>
 ''' Base for the file helpers. The reader and writer opened here stay in fArchivoAleer and
 ''' fArchivoEscribir for subclasses to use, and the caller must close them. Every method rethrows
