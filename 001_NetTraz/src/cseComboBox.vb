@@ -50,7 +50,7 @@ Public Class cseComboBox
         Try
 
             ' Path and name are joined with no separator, so _path_archivo must end in a
-            ' backslash, as fcnDevolverCapertaSeleccionada returns it.
+            ' backslash, as fcnDevolverCarpetaSeleccionada returns it.
             If System.IO.File.Exists(_path_archivo + _nombre_archivo) Then
                 Dim _StreamLoad As New IO.StreamReader(_path_archivo + _nombre_archivo)
                 Stream = _StreamLoad
@@ -429,18 +429,18 @@ Public Class cseComboBox
 
     Public Function fcnDataTable(ByVal _sql As String) As DataTable
 
-        Dim dataSet As New DataTable
+        Dim _datatable As New DataTable
         Try
             Using _conexion As New FbConnection(My.Settings.setConexionDAT)
                 _conexion.Open()
 
                 Dim _adapter As New FbDataAdapter(_sql, _conexion)
-                dataSet.Clear()
-                _adapter.Fill(dataSet)
+                _datatable.Clear()
+                _adapter.Fill(_datatable)
 
                 ' Returning inside Using still disposes the connection; the filled table stays
                 ' usable.
-                Return dataSet
+                Return _datatable
 
             End Using
 

@@ -60,7 +60,7 @@ Public Class cseFunciones
 
     End Function
 
-    Public Function fcnDevolverCapertaSeleccionada(ByVal _folderprincipal As FolderBrowserDialog) As String
+    Public Function fcnDevolverCarpetaSeleccionada(ByVal _folderprincipal As FolderBrowserDialog) As String
 
         Try
             If _folderprincipal.ShowDialog = Windows.Forms.DialogResult.OK Then

@@ -461,7 +461,7 @@ Public Class cseSQL
         ' days are inside it.
         Dim desde As String = _fecha_desde.ToString("yyyy-MM-dd 00:00:00")
         Dim hasta As String = _fecha_hasta.ToString("yyyy-MM-dd 23:59:59")
-        Dim tblLaboratorios As New DataTable
+        Dim tblEventos As New DataTable
 
         Using _Conexion As New FirebirdSql.Data.FirebirdClient.FbConnection(My.Settings.setConexionDAT)
             _Conexion.Open()
@@ -481,9 +481,9 @@ Public Class cseSQL
                     " VTMACOMPROBTRAZABILIDAD.ID_COMPROBANTE  " & _
                     "FROM VTMACOMPROBTRAZABILIDAD  " & _
                     " WHERE (VTMACOMPROBTRAZABILIDAD.tip_comprobante like '%" & Replace(_tipocomprobante, "'", "''") & "%' and VTMACOMPROBTRAZABILIDAD.nro_comprobante LIKE '%" & Replace(_nrocomprobante, "'", "''") & "%') and VTMACOMPROBTRAZABILIDAD.FECHA_HORA BETWEEN '" & desde & "' and '" & hasta & "' and mar_anulado = 'N'  and tip_comprobante is not NULL", _Conexion)
-                adapterVentas.Fill(tblLaboratorios)
+                adapterVentas.Fill(tblEventos)
             Else
-                Dim adapterVentas As New FirebirdSql.Data.FirebirdClient.FbDataAdapter( _
+                Dim adapterEventos As New FirebirdSql.Data.FirebirdClient.FbDataAdapter( _
                     " SELECT  " & _
                     "VTMACOMPROBTRAZABILIDAD.NRO_SUCURSAL, " & _
                     " VTMACOMPROBTRAZABILIDAD.TIP_COMPROBANTE, " & _
@@ -497,10 +497,10 @@ Public Class cseSQL
                     " VTMACOMPROBTRAZABILIDAD.ID_COMPROBANTE  " & _
                     "FROM VTMACOMPROBTRAZABILIDAD  " & _
                     " WHERE (VTMACOMPROBTRAZABILIDAD.gln_origen like '" & Replace(_gln, "'", "''") & "' or VTMACOMPROBTRAZABILIDAD.gln_destino like '" & Replace(_gln, "'", "''") & "') and VTMACOMPROBTRAZABILIDAD.FECHA_HORA BETWEEN '" & desde & "' and '" & hasta & "' and mar_anulado = 'N' and tip_comprobante is NULL ", _Conexion)
-                adapterVentas.Fill(tblLaboratorios)
+                adapterEventos.Fill(tblEventos)
             End If
 
-            Return tblLaboratorios
+            Return tblEventos
         End Using
     End Function
 
@@ -508,7 +508,7 @@ Public Class cseSQL
     ''' id_comprobante is the generator value shared by a voucher's header and its unit lines.
     ''' </summary>
     Public Function fcnBuscarEventosDetalle(ByVal id_comprobante As Double) As DataTable
-        Dim tblLaboratorios As New DataTable
+        Dim tblDetalle As New DataTable
         Using _Conexion As New FirebirdSql.Data.FirebirdClient.FbConnection(My.Settings.setConexionDAT)
             _Conexion.Open()
             Dim adapter As New FirebirdSql.Data.FirebirdClient.FbDataAdapter( _
@@ -522,8 +522,8 @@ Public Class cseSQL
                 " PRMAEVENTOSPRODUCTO.ID_COMPROBANTE  " & _
                 "FROM PRMAEVENTOSPRODUCTO  " & _
                 " WHERE PRMAEVENTOSPRODUCTO.id_comprobante = " & id_comprobante, _Conexion)
-            adapter.Fill(tblLaboratorios)
-            Return tblLaboratorios
+            adapter.Fill(tblDetalle)
+            Return tblDetalle
         End Using
     End Function
     ''' <summary>

@@ -287,11 +287,11 @@ Public Class cseValidar
 
                         If Not objListaObrasSociales Is Nothing Then
 
-                            For Each log In objListaObrasSociales
+                            For Each obrasocial In objListaObrasSociales
 
-                                If log.cod_obrasocial = _cod_obrasocial Then
+                                If obrasocial.cod_obrasocial = _cod_obrasocial Then
 
-                                    _id_obrasocial = log.id_trazabilidad
+                                    _id_obrasocial = obrasocial.id_trazabilidad
 
                                     Exit For
 

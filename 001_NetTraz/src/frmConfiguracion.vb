@@ -11,27 +11,27 @@ Public Class frmConfiguracion
     Private Sub btnVentasIN_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnVentasIN.Click
         ' All the folder buttons share the one folderPrincipal dialog. Whatever the helper returns
         ' replaces the textbox text.
-        Me.txtCarpetaVentasIN.Text = objFunciones.fcnDevolverCapertaSeleccionada(Me.folderPrincipal)
+        Me.txtCarpetaVentasIN.Text = objFunciones.fcnDevolverCarpetaSeleccionada(Me.folderPrincipal)
     End Sub
 
     Private Sub btnVentasOUT_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnVentasOUT.Click
-        Me.txtCarpetaVentasOUT.Text = objFunciones.fcnDevolverCapertaSeleccionada(Me.folderPrincipal)
+        Me.txtCarpetaVentasOUT.Text = objFunciones.fcnDevolverCarpetaSeleccionada(Me.folderPrincipal)
     End Sub
 
     Private Sub btnVentasBKP_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnVentasBKP.Click
-        Me.txtCarpetaVentasBKP.Text = objFunciones.fcnDevolverCapertaSeleccionada(Me.folderPrincipal)
+        Me.txtCarpetaVentasBKP.Text = objFunciones.fcnDevolverCarpetaSeleccionada(Me.folderPrincipal)
     End Sub
 
     Private Sub btnComprasOUT_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnComprasOUT.Click
-        Me.txtCarpetaComprasOUT.Text = objFunciones.fcnDevolverCapertaSeleccionada(Me.folderPrincipal)
+        Me.txtCarpetaComprasOUT.Text = objFunciones.fcnDevolverCarpetaSeleccionada(Me.folderPrincipal)
     End Sub
 
     Private Sub btnComprasBKP_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnComprasBKP.Click
-        Me.txtCarpetaComprasBKP.Text = objFunciones.fcnDevolverCapertaSeleccionada(Me.folderPrincipal)
+        Me.txtCarpetaComprasBKP.Text = objFunciones.fcnDevolverCarpetaSeleccionada(Me.folderPrincipal)
     End Sub
 
     Private Sub btnAdicionales_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdicionales.Click
-        Me.txtCarpetaAdicionales.Text = objFunciones.fcnDevolverCapertaSeleccionada(Me.folderPrincipal)
+        Me.txtCarpetaAdicionales.Text = objFunciones.fcnDevolverCarpetaSeleccionada(Me.folderPrincipal)
     End Sub
 
     Private Sub tsbotonGuardar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbotonGuardar.Click
@@ -125,6 +125,6 @@ Public Class frmConfiguracion
     ''' This handler is wired to btnVentasRDO through its Handles clause, not through its name.
     ''' </summary>
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnVentasRDO.Click
-        Me.txtCarpetaVentasRDO.Text = objFunciones.fcnDevolverCapertaSeleccionada(Me.folderPrincipal)
+        Me.txtCarpetaVentasRDO.Text = objFunciones.fcnDevolverCarpetaSeleccionada(Me.folderPrincipal)
     End Sub
 End Class

@@ -49,10 +49,10 @@ Public Class frmRecepcion
             ' An unchecked date picker sends Nothing, so the service gets no value for that
             ' filter. Checked dates are sent with ToShortDateString, which follows the current
             ' culture's date format.
-            Dim TxTNN As getTransaccionesNoConfirmadasResponse = objWS.getTransaccionesNoConfirmadas(-1, P_Usuario_Agente, P_Pass, Nothing, txtGLNDestino.Text, My.Settings.setGLNorigen, Nothing, -1, If(dtFechaOpeDesde.Checked = True, dtFechaOpeDesde.Value.ToShortDateString, Nothing), If(dtFechaOpeHasta.Checked = True, dtFechaOpeHasta.Value.ToShortDateString, Nothing), If(dtFechaTransDesde.Checked = True, dtFechaTransDesde.Value.ToShortDateString, Nothing), If(dtFechaTransHasta.Checked = True, dtFechaTransHasta.Value.ToShortDateString, Nothing), Nothing, Nothing, objFunciones.fcnDevolverVacioNumericoAnmat(txtNroRemito.Text), objFunciones.fcnDevolverVacioNumericoAnmat(txtNroFactura.Text), id_estado)
+            Dim Respuesta As getTransaccionesNoConfirmadasResponse = objWS.getTransaccionesNoConfirmadas(-1, P_Usuario_Agente, P_Pass, Nothing, txtGLNDestino.Text, My.Settings.setGLNorigen, Nothing, -1, If(dtFechaOpeDesde.Checked = True, dtFechaOpeDesde.Value.ToShortDateString, Nothing), If(dtFechaOpeHasta.Checked = True, dtFechaOpeHasta.Value.ToShortDateString, Nothing), If(dtFechaTransDesde.Checked = True, dtFechaTransDesde.Value.ToShortDateString, Nothing), If(dtFechaTransHasta.Checked = True, dtFechaTransHasta.Value.ToShortDateString, Nothing), Nothing, Nothing, objFunciones.fcnDevolverVacioNumericoAnmat(txtNroRemito.Text), objFunciones.fcnDevolverVacioNumericoAnmat(txtNroFactura.Text), id_estado)
 
-            Dim Msg As transaccionesNoConfirmadasWSResult = TxTNN.[return]
-            Dim listas() As transaccionPlainWS = Msg.list
+            Dim Resultado As transaccionesNoConfirmadasWSResult = Respuesta.[return]
+            Dim listas() As transaccionPlainWS = Resultado.list
 
             If Not listas Is Nothing Then
 

@@ -68,7 +68,7 @@ Public Class cseFunciones
 
     End Function
 
-    Public Function fcnDevolverCapertaSeleccionada(ByVal _folderprincipal As FolderBrowserDialog) As String
+    Public Function fcnDevolverCarpetaSeleccionada(ByVal _folderprincipal As FolderBrowserDialog) As String
         Try
             If _folderprincipal.ShowDialog = Windows.Forms.DialogResult.OK Then
                 ' The trailing "\" lets callers append file names directly. Cancel returns "".

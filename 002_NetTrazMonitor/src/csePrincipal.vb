@@ -30,13 +30,13 @@ Public Class csePrincipal
     ''' anything else gives 1, and an empty file keeps 2. All lines are joined into one row.
     ''' "APROBADO,12" and "OK" show as "[r.txt] APROBADO,12 OK".
     ''' </summary>
-    Public Function fcnBuscarEstadoTansaccion(ByVal _path As String, ByVal _listEstado As ListView) As Boolean
+    Public Function fcnBuscarEstadoTransaccion(ByVal _path As String, ByVal _listEstado As ListView) As Boolean
         Dim _linea As String = ""
         Dim _c As Integer
         _file = New FileInfo(_path)
 
         _c = 2
-        Dim _3 As Integer = 1
+        Dim _numero_linea As Integer = 1
         objLog = New cseLog
 
         ' A missing file throws here, before the Try, so the Finally does not run.
@@ -46,7 +46,7 @@ Public Class csePrincipal
                 ' The joined text is trimmed before each append, so spaces at the joins collapse
                 ' to one.
                 _linea = _linea.Trim & " " & Me.fArchivoAleer.ReadLine
-                If _3 = 1 Then
+                If _numero_linea = 1 Then
                     If Split(_linea.Trim, ",")(0) = "APROBADO" Then
                         _c = 0
                     Else
@@ -56,7 +56,7 @@ Public Class csePrincipal
 
                 End If
 
-                _3 += 1
+                _numero_linea += 1
             Loop
             objLog.fcnMostrarEstado(_listEstado, "[" & _file.Name & "] " & _linea, _c)
         Catch ex As Exception

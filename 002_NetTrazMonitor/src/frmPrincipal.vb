@@ -85,7 +85,7 @@ Public Class frmPrincipal
                             ' Moving the mark forward to the newest file stops the same files from
                             ' being processed again on later scans.
                             If infoArchivo.CreationTime > _FechaCreacion Then _FechaCreacion = infoArchivo.CreationTime
-                            objPrincipal.fcnBuscarEstadoTansaccion(My.Settings.setCarpetaVentasRTA & infoArchivo.Name, listEstado)
+                            objPrincipal.fcnBuscarEstadoTransaccion(My.Settings.setCarpetaVentasRTA & infoArchivo.Name, listEstado)
                             ' The log is reloaded after each processed file so the Log tab shows
                             ' its result.
                             rtbTexto.Text = objPrincipal.fcnCargarLog(My.Application.Info.DirectoryPath & "\log.txt")
