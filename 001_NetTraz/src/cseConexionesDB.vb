@@ -40,8 +40,6 @@ Public Class cseConexionesDB
     ''' </summary>
     Public Function fcnConectarDBFirebird(ByVal _bd As String, Optional ByVal _usuario As String = "", Optional ByVal _clave As String = "") As Boolean
 
-        Dim conectado As Boolean = False
-
         Try
 
             Try
@@ -54,9 +52,7 @@ Public Class cseConexionesDB
                     _conexion.Open()
                 End If
 
-                conectado = True
-
-                Return conectado
+                Return True
 
             Catch _FbError As FirebirdSql.Data.FirebirdClient.FbException
                 Throw New System.Exception(_FbError.ToString)

@@ -25,12 +25,9 @@ Public Class cseFunciones
 
     Public Function fcnVerificarConexionRed() As Boolean
 
-        Dim oVar As Boolean = False
-
         Try
 
-            oVar = My.Computer.Network.IsAvailable
-            Return oVar
+            Return My.Computer.Network.IsAvailable
 
         Catch ex As Exception
             Throw New System.Exception(ex.ToString)
@@ -195,8 +192,7 @@ Public Class cseFunciones
     Public Function fcnDevolverFechaDDMMYYYY(ByVal oFecha As String) As String
 
         ' Reverses three two-character pairs: "240315" gives "15/03/24".
-        Dim _fechaOk As String = Mid(oFecha, 5, 2) + "/" + Mid(oFecha, 3, 2) + "/" + Mid(oFecha, 1, 2)
-        Return _fechaOk
+        Return Mid(oFecha, 5, 2) + "/" + Mid(oFecha, 3, 2) + "/" + Mid(oFecha, 1, 2)
 
 
     End Function

@@ -701,10 +701,10 @@ Public Class cseValidar
                 End If
             End If
 
-            If System.IO.File.Exists(My.Settings.setCarpetaEventosRTA & fcnDevolverNombreArchivoEvento(_id_evento, _gln_proveedor, _nro_factura, _f_evento, _h_evento).ToString() & ".RTA") Then
-                objLog.fcnEscribirArchivo(My.Settings.setCarpetaEventosRTA & fcnDevolverNombreArchivoEvento(_id_evento, _gln_proveedor, _nro_factura, _f_evento, _h_evento).ToString() & numRandom & ".RTA", Estado & "," & _codigo_transaccion, Errores)
+            If System.IO.File.Exists(My.Settings.setCarpetaEventosRTA & fcnDevolverNombreArchivoEvento(_id_evento, _gln_proveedor, _nro_factura, _f_evento, _h_evento) & ".RTA") Then
+                objLog.fcnEscribirArchivo(My.Settings.setCarpetaEventosRTA & fcnDevolverNombreArchivoEvento(_id_evento, _gln_proveedor, _nro_factura, _f_evento, _h_evento) & numRandom & ".RTA", Estado & "," & _codigo_transaccion, Errores)
             Else
-                objLog.fcnEscribirArchivo(My.Settings.setCarpetaEventosRTA & fcnDevolverNombreArchivoEvento(_id_evento, _gln_proveedor, _nro_factura, _f_evento, _h_evento).ToString() & ".RTA", Estado & "," & _codigo_transaccion, Errores)
+                objLog.fcnEscribirArchivo(My.Settings.setCarpetaEventosRTA & fcnDevolverNombreArchivoEvento(_id_evento, _gln_proveedor, _nro_factura, _f_evento, _h_evento) & ".RTA", Estado & "," & _codigo_transaccion, Errores)
             End If
 
             Return bRetorno

@@ -99,7 +99,7 @@ Public Class frmCancelarEventos
                     ' gives -1, R gives 1, N gives 0. Any other value, or a result shorter than
                     ' three elements, leaves bVenta at 0.
                     For intPosi = 0 To objValidar.fcnOrigenDestino(CStr(dgMaestro.CurrentRow.Cells.Item("id_evento").Value)).Length - 1
-                        vOrigenDestino = objValidar.fcnOrigenDestino(CStr(dgMaestro.CurrentRow.Cells.Item("id_evento").Value))(intPosi).ToString
+                        vOrigenDestino = objValidar.fcnOrigenDestino(CStr(dgMaestro.CurrentRow.Cells.Item("id_evento").Value))(intPosi)
 
                         Select Case intPosi
                             Case 0

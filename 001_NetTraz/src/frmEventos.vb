@@ -109,7 +109,7 @@ Public Class frmEventos
                     ' Each character of the code string is one slot: position 0 is origin, 1 is
                     ' destination, 2 is annulment. A character not listed below leaves the slot as
                     ' initialised (Nothing or 0).
-                    tipoDestinosF = cseValidar.fcnOrigenDestino(Split(cboxEventos.Text, ",")(0))(indice).ToString()
+                    tipoDestinosF = cseValidar.fcnOrigenDestino(Split(cboxEventos.Text, ",")(0))(indice)
 
                     Select Case indice
                         Case 0 'Origen

@@ -198,10 +198,8 @@ Public Class cseArchivos
     End Function
 
     Public Function fcnVerificarSiExisteArchivo(ByVal _carpetayarchivo As String) As Boolean
-        Dim _existe As Boolean = False
         Try
-            _existe = My.Computer.FileSystem.FileExists(_carpetayarchivo)
-            Return _existe
+            Return My.Computer.FileSystem.FileExists(_carpetayarchivo)
         Catch ex As Exception
             Throw New Exception(ex.ToString)
         End Try

@@ -34,10 +34,8 @@ Public Class cseFunciones
     End Function
 
     Public Function fcnVerificarConexionRed() As Boolean
-        Dim _hayconexion As Boolean = False
         Try
-            _hayconexion = My.Computer.Network.IsAvailable
-            Return _hayconexion
+            Return My.Computer.Network.IsAvailable
         Catch ex As Exception
             Throw New Exception(ex.ToString)
         End Try
