@@ -2,7 +2,7 @@ Imports WsConnector
 Imports WsConnector.ServiceReference
 
 ''' <summary>
-''' The jobs with the Firebird database on (NETTRAZ_TEST_DB, started by `run.sh test`).
+''' The screens and files with the Firebird database on (NETTRAZ_TEST_DB, started by `run.sh test`).
 ''' </summary>
 Public Class BaseDatosTests
     Private ReadOnly raiz As String = fcnPrepararCarpetas(True)

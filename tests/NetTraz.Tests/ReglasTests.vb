@@ -1,6 +1,6 @@
 ''' <summary>
-''' The rules the jobs rest on: header and detail parsing, file naming, origin and destination by
-''' event, and the CSV loaders.
+''' The rules the screens and files rest on: header and detail parsing, file naming, origin and
+''' destination by event, and the CSV loaders.
 ''' </summary>
 Public Class ReglasTests
     Private ReadOnly raiz As String = fcnPrepararCarpetas()
